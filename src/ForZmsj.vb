@@ -20,6 +20,29 @@ Public Class ForZmsj
     End Sub
 
     ''' <summary>
+    ''' Makes the strip borderless across the screen, starts the text at the right edge and
+    ''' starts scrolling.
+    ''' </summary>
+    Private Sub ForZmsj_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        Me.Left = 0
+        Me.Width = SW0
+        Me.Height = 60
+        h0 = Me.Height
+        psX = SW0 - 200
+        sjfs = "zmsj"
+        Timer1.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the cursor's offset and the height for dragging and resizing in MouseMove.
+    ''' </summary>
+    Private Sub ForZmsj_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        mouse_offset = e.Location
+        h0 = Me.Height
+    End Sub
+
+    ''' <summary>
     ''' A double-click brings the main form back maximised and closes the strip.
     ''' </summary>
     Private Sub ForZmsj_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DoubleClick

@@ -34,7 +34,7 @@ Partial Public Class Form1
         tableName = "yyqz"
         arr = DirPath & "data\" & tableName & ".mdb"
         arr = "select CM,CY from " & tableName
-        IsOk = DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
         ProgressBar1.Value = 20
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then
@@ -56,7 +56,7 @@ Partial Public Class Form1
         tableName = "yyhz"
         arr = DirPath & "data\" & tableName & ".mdb"
         arr = "select CM,CY from " & tableName
-        IsOk = DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
         ProgressBar1.Value = 40
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then
@@ -76,7 +76,7 @@ Partial Public Class Form1
         tableName = "yycg"
         arr = DirPath & "data\" & tableName & ".mdb"
         arr = "select CM,CY from " & tableName
-        IsOk = DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
         ProgressBar1.Value = 60
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then
@@ -96,7 +96,7 @@ Partial Public Class Form1
         tableName = "zhck"
         arr = DirPath & "data\" & tableName & ".mdb"
         arr = "select CM,CY from " & tableName
-        IsOk = DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
         ProgressBar1.Value = 80
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then

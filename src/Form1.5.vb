@@ -75,7 +75,7 @@ Partial Public Class Form1
             ' the CM list.
             pcky = " " & pcky & ","  '增加后缀√
             strArr = "select CM,CY from " + strCk + " where (instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
-            sfcz = DataSeek(strVel, strCk, strArr)
+            sfcz = ModSub.DataSeek(strVel, strCk, strArr)
             LbSx = MdbTable.Rows.Count
             ' Only the first matching row is used for the synonym text.
             If LbSx > 0 And sfcz = True Then
@@ -126,7 +126,7 @@ Partial Public Class Form1
             ' spaces, the word, a comma and a space.
             pcky = " " & pcky & " "
             strArr = "select CM from " + strCk + " where (instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
-            sfcz = DataSeek(strVel, strCk, strArr)
+            sfcz = ModSub.DataSeek(strVel, strCk, strArr)
             LbSx = MdbTable.Rows.Count
             If LbSx > 0 And sfcz = True Then
                 For SxInt = 0 To LbSx - 1

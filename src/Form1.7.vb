@@ -6,7 +6,6 @@ Imports Microsoft.Win32
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Const SPI_SETDESKWALLPAPER As Int32 = 20
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         If sjfs = "ks" Then

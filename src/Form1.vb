@@ -110,12 +110,6 @@ Partial Public Class Form1
     Private Const SPIF_SENDWININICHANGE As Integer = 2
 
     Public Declare Auto Function GetDC Lib "user32 " Alias "GetDC" (ByVal hwnd As Integer) As IntPtr
-    ''' <summary>
-    ''' With SPI_SETDESKWALLPAPER, lpvParam is the image path. Passing SPIF_UPDATEINIFILE Or
-    ''' SPIF_SENDWININICHANGE (1 Or 2 = 3) both saves the setting and notifies other top-level
-    ''' windows.
-    ''' </summary>
-    Private Declare Auto Function SystemParametersInfo Lib "user32.dll" Alias "SystemParametersInfo" (ByVal uAction As Integer, ByVal uParam As Integer, ByVal lpvParam As String, ByVal fuWinIni As Integer) As Integer
 
     ''' <summary>
     ''' InitializeComponent creates the controls. Every WithEvents field stays Nothing until it

@@ -142,7 +142,7 @@ Public Class Input
                 MsgBox("请在树视图中选择识记方式！", MsgBoxStyle.Information, "提示")
                 Exit Sub
         End Select
-        blnCk = DataSeek(strSQL, strFSJ, strSelect)
+        blnCk = ModSub.DataSeek(strSQL, strFSJ, strSelect)
         intSl = MdbTable.Rows.Count  '--获取查询结果中的记录数
         If blnCk And intSl > 0 Then
             ReDim arrCk(intSl - 1, 2)

@@ -1602,13 +1602,13 @@ Label6:
         Dim macid2 As Integer, cai As Integer, machine As Integer, mai As Integer
         Dim cai2 As UInteger
         Dim macid As String = "hnxpzlp"
-        Dim objMC As ManagementClass
-        Dim objMOC As ManagementObjectCollection
+        Dim objMC As Wmi.ManagementClass
+        Dim objMOC As List(Of Wmi.ManagementObject)
         Dim myid As String
         Try
-            objMC = New ManagementClass("Win32_Processor")
+            objMC = New Wmi.ManagementClass("Win32_Processor")
             objMOC = objMC.GetInstances()
-            For Each objMO As ManagementObject In objMOC
+            For Each objMO As Wmi.ManagementObject In objMOC
                 macid = objMO.Properties("ProcessorId").Value.ToString
             Next
 
@@ -1617,17 +1617,17 @@ Label6:
         End Try
         myid = ""
         Try
-            Dim objMOS As System.Management.ManagementObjectSearcher
-            Dim objMObj As ManagementObject
-            objMOS = New System.Management.ManagementObjectSearcher("SELECT * FROM Win32_PhysicalMedia")
+            Dim objMOS As Wmi.ManagementObjectSearcher
+            Dim objMObj As Wmi.ManagementObject
+            objMOS = New Wmi.ManagementObjectSearcher("SELECT * FROM Win32_PhysicalMedia")
             For Each objMObj In objMOS.Get()
                 myid = objMObj("SerialNumber").ToString.Trim()
             Next
         Catch
 
-            Dim objMOS As System.Management.ManagementObjectSearcher
-            Dim objMObj As ManagementObject
-            objMOS = New System.Management.ManagementObjectSearcher("SELECT * FROM Win32_DiskDrive")
+            Dim objMOS As Wmi.ManagementObjectSearcher
+            Dim objMObj As Wmi.ManagementObject
+            objMOS = New Wmi.ManagementObjectSearcher("SELECT * FROM Win32_DiskDrive")
 
             For Each objMObj In objMOS.Get()
                 cai2 = objMObj("signature")

@@ -994,7 +994,7 @@ dcEnd:
     Friend Function NetLinked() As Boolean
         ' 检察是否联网
         Dim url As String = "http://www.baidu.com"
-        Return ModFunction.InternetCheckConnection(url, 1, 0)
+        Return Wininet.InternetCheckConnection(url, 1, 0)
     End Function
     Friend Function FileJmJys(ByVal fileName As String) As Boolean
 
@@ -1003,7 +1003,7 @@ dcEnd:
         Try
             Dim ifJm As Boolean
             flJys = Replace(fileName, ".mdb", ".rar")
-            ifJm = ModFunction.JmjmFile(flJys, "YOUR_FILE_KEY", "out")
+            ifJm = ModFunction.JmjmFile(flJys, "dcyyWord", "out")
             If ifJm = False Then
                 Return False
             End If
@@ -1029,8 +1029,8 @@ dcEnd:
         Try
             Dim ds As New DataSet
             strCon = "Provider=Microsoft.Jet.OLEDB.4.0;Jet OLEDB:Database Password = YOUR_DB_PASSWORD" & strTable & ";Data Source = " & dataName
-            Dim dtCon As New System.Data.OleDb.OleDbConnection(strCon) '连接到数据源 
-            Dim ad As New System.Data.OleDb.OleDbDataAdapter(sql, dtCon)
+            Dim dtCon As New Jet.OleDbConnection(strCon) '连接到数据源 
+            Dim ad As New Jet.OleDbDataAdapter(sql, dtCon)
             ad.Fill(ds, strTable)
             Try
                 Sub_Main.MdbTable.Rows.Clear()
