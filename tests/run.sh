@@ -1,0 +1,19 @@
+#!/bin/bash
+# Builds the program, its data files and the tests, then runs the tests under Xvfb and Mono.
+set -e
+cd "$(dirname "$0")/.."
+dotnet build tests/dcyy.tests.vbproj -nologo -v q
+mono tools/mkdata/bin/Debug/net48/mkdata.exe tools/tables src/data
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+set +e
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" tests/bin/Debug/net48/dcyy.tests.dll -noshadow -parallel none -xml /tmp/dcyy-tests.xml
+code=$?
+python3 - <<'PY'
+import xml.etree.ElementTree as ET
+try:
+    a = ET.parse('/tmp/dcyy-tests.xml').getroot().find('assembly')
+    print('%s passed, %s failed' % (a.get('passed'), int(a.get('failed')) + int(a.get('errors', 0))))
+except Exception:
+    print('0 passed, 1 failed')
+PY
+exit $code
