@@ -46,7 +46,7 @@ Public Class ForKzbz
         Sub_Main.mouseGraph.DrawString(txt, New Font("宋体", 14), New SolidBrush(Sub_Main.bzColor), Me.Left - Sub_Main.MeForm.ListBox1.Width, Me.Top - 65)
         ' Overwrites any existing image for the same strCm.
         Dim outPath As String = Sub_Main.DirPath & "image\" & Sub_Main.strCm & ".jpg"
-        Sub_Main.pictureTextImg.Save(outPath, System.Drawing.Imaging.ImageFormat.Jpeg) '保存图像
+        ModFunction.SaveImageFile(Sub_Main.pictureTextImg, outPath, System.Drawing.Imaging.ImageFormat.Jpeg) '保存图像
         Sub_Main.MeForm.PictureBox1.Image = Sub_Main.pictureTextImg
 
         Me.Close()

@@ -92,7 +92,7 @@ Partial Public Class Form1
                     Dim fn As String = file_array.Item(m).ToString
                     ' Drops the folder and extension, for example "...\image\apple.jpg" becomes
                     ' "apple".
-                    fn = Replace(fn, DirPath + "image\", "")
+                    fn = Path.GetFileName(fn)
                     fn = Replace(fn, ".jpg", "")
                     arrCk(m, 0) = fn
                     ' arrZhcm and arrZhcy run in parallel, so the meaning is read at the same

@@ -122,9 +122,8 @@ Partial Public Class Form1
             fch = Nothing
             strCk = "fycb"
             strVel = DirPath + "data/" + strCk + ".mdb"
-            ' pcky still carries the wrapping from step four, so the search text here is two
-            ' spaces, the word, a comma and a space.
-            pcky = " " & pcky & " "
+            ' The antonym pairs are searched for " word ", as DrawKzt does.
+            pcky = " " & strCm & " "
             strArr = "select CM from " + strCk + " where (instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
             sfcz = ModSub.DataSeek(strVel, strCk, strArr)
             LbSx = MdbTable.Rows.Count
@@ -301,7 +300,7 @@ Partial Public Class Form1
                                 Select Case xdstr
                                     Case "顺序"
                                         strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
-                                    Case "倒序"
+                                    Case "逆序"
                                         ' Reverse order matches by ending, e.g. key "tion" matches
                                         ' "nation".
                                         strArr = "select CM,CY from " + strck + " where (right(CM,len('" & sqlKy & "'))='" & sqlKy & "')"
@@ -310,7 +309,7 @@ Partial Public Class Form1
                                 Select Case xdstr
                                     Case "顺序"
                                         strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
-                                    Case "倒序"
+                                    Case "逆序"
                                         strArr = "select CM,CY from " + strck + " where (right(CM,len('" & sqlKy & "'))= '" & sqlKy & "' and instr(LB,'" & pcLb & "') > 0)"
                                 End Select
                             End If
@@ -320,14 +319,14 @@ Partial Public Class Form1
                                     Case "顺序"
                                         ' Only words of exactly xdInt characters are returned.
                                         strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and CM like '" & sqlKy & "%')"
-                                    Case "倒序"
+                                    Case "逆序"
                                         strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and (right(CM,len('" & sqlKy & "'))= '" & sqlKy & "'))"
                                 End Select
                             Else
                                 Select Case xdstr
                                     Case "顺序"
                                         strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
-                                    Case "倒序"
+                                    Case "逆序"
                                         strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and right(CM,len('" & sqlKy & "'))=  '" & sqlKy & "' and instr(LB,'" & pcLb & "') > 0)"
                                 End Select
                             End If
@@ -363,7 +362,7 @@ Partial Public Class Form1
                     Else
                         strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
                     End If
-                ElseIf cxDm = "倒序" Then
+                ElseIf cxDm = "逆序" Then
                     If pcLb = "全部" Then
                         ' Reverse order matches the text after the first space, e.g. "aft" matches
                         ' "look after". With no space instr gives 0, so the whole CM is compared.

@@ -49,9 +49,9 @@ Partial Public Class Form1
             Exit Sub
         End If
         Dim zhujiaci As String = DirPath & "data\scb.txt"
-        ' True appends, so every save adds lines to scb.txt; Encoding.Default is the system ANSI
-        ' code page.
-        Dim MyFile As New StreamWriter(zhujiaci, True, System.Text.Encoding.Default)
+        ' True appends, so every save adds lines to scb.txt, in the GB2312 that ReadFileToArray
+        ' reads.
+        Dim MyFile As New StreamWriter(zhujiaci, True, System.Text.Encoding.GetEncoding("gb2312"))
         ' One line per list item, arrCk columns 0 and 1 joined by two spaces; arrCk needs at least
         ' as many rows as the list.
         For n = 1 To ListBox1.Items.Count
@@ -247,7 +247,7 @@ qjk:        strCm = Trim(ListBox1.Items(sjtpjs - 1))
                 Dim fi As FileInfo = New FileInfo(strPicFile)
                 ' Files of 10 bytes or less count as missing, and the default background is shown.
                 If fi.Length > 10 Then
-                    backImg = New Bitmap(strPicFile)
+                    backImg = GetImgForArray(strPicFile)
                 Else
                     backImg = My.Resources.dcyyBj
                 End If
@@ -507,7 +507,7 @@ A1:         gpg.DrawImage(myBitmapImg, 0, 0)
                 MyVoice.Rate = -10
         End Select
         ' ——————保存到XML文件中
-        Dim b As Boolean = ModifyXml(DirPath & "config.xml", "读音速度", "title", st)
+        Dim b As Boolean = ModifyXml(DirPath & "data\config.xml", "读音速度", "title", st)
 
     End Sub
 
@@ -526,17 +526,18 @@ A1:         gpg.DrawImage(myBitmapImg, 0, 0)
                 MyVoice.Volume = 100
         End Select
         ' ——————保存到XML文件中
-        Dim b As Boolean = ModifyXml(DirPath & "config.xml", "读音音量", "title", st)
+        Dim b As Boolean = ModifyXml(DirPath & "data\config.xml", "读音音量", "title", st)
     End Sub
 
-    Private Sub mnuCobSjsb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCobSjsb.Click
+    Private Sub mnuCobSjsb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCobSjsb.SelectedIndexChanged
         ' 测试教材选择
+        If Form1Show = False Then Exit Sub
 
         ' ---设置模块变量
         SjSb = mnuCobSjsb.Text
 
         ' ---- 修改配置XML文件
-        Dim b As Boolean = ModifyXml(DirPath + "config.xml", "识记教材", "title", SjSb)
+        Dim b As Boolean = ModifyXml(DirPath + "data\config.xml", "识记教材", "title", SjSb)
     End Sub
     Private Sub TextBox1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.DoubleClick
         TextBox1.Text = ""
@@ -567,7 +568,7 @@ A1:         gpg.DrawImage(myBitmapImg, 0, 0)
             Dim strImageFile As String = DirPath + "image\" & strCm & ".jpg"
             ' Overwrites image\<strCm>.jpg, which the "kj" drill loads, so the note stays on that
             ' word's picture.
-            pictureTextImg.Save(strImageFile, Imaging.ImageFormat.Jpeg)
+            SaveImageFile(pictureTextImg, strImageFile, Imaging.ImageFormat.Jpeg)
             PictureBox1.Image = pictureTextImg
             TextBox1.Visible = False
         End If
@@ -590,6 +591,106 @@ A1:         gpg.DrawImage(myBitmapImg, 0, 0)
             Else
                 TextBox1.ForeColor = Color.Black
             End If
+        End If
+    End Sub
+
+    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
+        Dim idx As Integer = ListBox1.SelectedIndex
+        If idx = -1 Then Exit Sub
+        cnuSc.Enabled = True : cnuXc.Enabled = True
+        If sjfs <> "kz" And sjfs <> "bz" And (ckLb = ckType.yydj Or ckLb = ckType.yycy Or ckLb = ckType.cyyy) Then
+            ' Each sentence row fills two list items, so the row is index \ 2.
+            strCm = arrCk(idx \ 2, 0) & "+" & arrCk(idx \ 2, 1)
+            DrawPyCmCy()
+            PictureBox1.Image = pictureTextImg
+            sjfs = "yyjz"
+            Exit Sub
+        End If
+        strCm = Trim(arrCk(idx, 0))
+        Dim DirImg As String = DirPath & "image\" & strCm & ".jpg"
+        If sjfs = "kz" Then
+            DrawKzt(idx)
+            Exit Sub
+        ElseIf sjfs = "bz" Then
+            ClearEnter()
+            pictureTextImg = New Bitmap(GetImgForArray(DirImg), PictureBox1.Width, PictureBox1.Height)
+            PictureBox1.Image = pictureTextImg
+            mouseGraph = Graphics.FromImage(pictureTextImg)
+            If mnuCobBzfs.Text = "鼠标拖写" Then
+                Dim but1 As New Button With {.Text = "确认", .BackColor = Color.White}
+                Dim but2 As New Button With {.Text = "清除", .BackColor = Color.White}
+                but1.Location = New Point(PictureBox1.Width - 2 * but1.Width - 20, PictureBox1.Height - but1.Height - 10)
+                but2.Location = New Point(PictureBox1.Width - but2.Width - 10, but1.Top)
+                AddHandler but1.Click, AddressOf but1_Clicked
+                AddHandler but2.Click, AddressOf but2_Clicked
+                PictureBox1.Controls.Add(but1) : PictureBox1.Controls.Add(but2)
+            End If
+            Exit Sub
+        End If
+        Select Case ckLb
+            Case ckType.dcfj
+                strFj = arrCk(idx, 3)
+                GetFjczy()
+            Case ckType.yyqz, ckType.yyhz, ckType.yycg
+                ' Example words from the loaded word list that begin with the prefix, end with
+                ' the suffix or contain the root.
+                strFj = Nothing : strCz = Nothing
+                For i As Integer = 0 To UBound(arrZhcm)
+                    If (ckLb = ckType.yyqz AndAlso arrZhcm(i).StartsWith(strCm)) OrElse (ckLb = ckType.yyhz AndAlso arrZhcm(i).EndsWith(strCm)) OrElse (ckLb = ckType.yycg AndAlso InStr(arrZhcm(i), strCm) > 0) Then
+                        strCz &= arrZhcm(i) & " " & arrZhcy(i) & vbCrLf
+                    End If
+                Next
+            Case Else
+                Dczdfj(strCm)
+                GetFjczy()
+        End Select
+        backImg = Nothing
+        DrawPyCmCy()
+        PictureBox1.Image = pictureTextImg
+        If File.Exists(DirImg) Then
+            PictureBox1.BackgroundImage = GetImgForArray(DirImg)
+            imgDownloadOk = True
+        ElseIf netLink Then
+            imgDownloadOk = False
+            Dim strCzt() As String = Nothing
+            Dim CmStr As String = strCm
+            If CyFc(arrCk(idx, 1), strCzt) Then CmStr = strCzt(0)
+            WebBrowser3.Navigate("http://image.baidu.com/i?lm=3&tn=baiduimage&ct=201326592&cl=2&word=" & System.Web.HttpUtility.UrlEncode(CmStr, System.Text.Encoding.GetEncoding("GB2312")) & "&s=0#pn=0")
+        Else
+            imgDownloadOk = True
+        End If
+        If sjfs = "cs" Then
+            ' Timer1_Tick and PictureBox1_Click read the meanings 1-based, in list order.
+            sjdclb.Add(arrCk(idx, 1))
+            MyVoice.Speak(strCm, SpeechVoiceSpeakFlags.SVSFlagsAsync)
+            If netLink Then
+                Select Case mnuCobcd.Text
+                    Case "百度词典" : WebBrowser2.Navigate("http://dict.baidu.com/s?wd=" & strCm & "&f=3")
+                    Case "搜搜词典" : WebBrowser2.Navigate("http://dict.soso.com/q?sc=dict&ch=w.ptl&w=" & strCm)
+                    Case "必应词典" : WebBrowser2.Navigate("http://dict.bing.com.cn/#" & strCm)
+                End Select
+            End If
+            If idx = ListBox1.Items.Count - 1 Then
+                mnuDz.Enabled = True : mnuKj.Enabled = True : mnuTj.Enabled = True : mnuKs.Enabled = True
+                mnuKz.Enabled = True : mnuCc.Enabled = True : mnuZz.Enabled = True
+                mnuCs.Image = Nothing : mnuDz.Image = My.Resources.dcyydp
+            End If
+        End If
+    End Sub
+
+    Private Sub PictureBox1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
+        mousePos = e.Location
+        If sjfs = "ks" Then
+            Dim rects() As Rectangle = {rect1, rect2, rect3, rect4}
+            selectXx = Array.FindIndex(rects, Function(r) r.Contains(e.Location))
+        ElseIf sjfs = "bz" AndAlso mnuCobBzfs.Text = "鼠标拖写" AndAlso e.Button = Windows.Forms.MouseButtons.Left AndAlso mouseGraph IsNot Nothing Then
+            mouseGraph.DrawLine(New Pen(bzColor, 2), drawX, drawY, e.X, e.Y)
+            drawX = e.X : drawY = e.Y
+            PictureBox1.Image = pictureTextImg
+            PictureBox1.Refresh()
+        ElseIf sjfs = "yyjz" Then
+            Dim icon As New Rectangle(Point.Empty, My.Resources.喇叭图标.Size)
+            PictureBox1.Cursor = If(icon.Contains(e.Location), Cursors.Hand, Cursors.Default)
         End If
     End Sub
 

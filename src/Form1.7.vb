@@ -108,7 +108,7 @@ Partial Public Class Form1
         If ListBox1.SelectedIndex = -1 Then Exit Sub
         Dim DirImg As String
         DirImg = DirPath & "image\" & strCm & ".jpg"
-        pictureTextImg.Save(DirImg, System.Drawing.Imaging.ImageFormat.Jpeg)
+        SaveImageFile(pictureTextImg, DirImg, System.Drawing.Imaging.ImageFormat.Jpeg)
         PictureBox1.Image = pictureTextImg
         PictureBox1.Refresh()
         ClearEnter()
@@ -131,6 +131,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub 退出ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem.Click
+        Me.Close()
     End Sub
 
     Private Sub mnuSetBz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetBz.Click
@@ -153,7 +154,7 @@ Partial Public Class Form1
         Try
             Dim DirImg As String = DirPath & "image\" & strCm & ".jpg"
             If System.IO.File.Exists(DirImg) Then
-                Dim bmp As New Bitmap(DirImg)
+                Dim bmp As Bitmap = GetImgForArray(DirImg)
                 ' The chosen picture is written as BMP over the file the current wallpaper
                 ' points to, then applied from that path.
                 bmp.Save(DesktopName, Imaging.ImageFormat.Bmp)
@@ -328,9 +329,8 @@ SCLOOP:                 Idx1 = Int(Rnd() * (sum))
                 End If
             End If
         Next
-        ' Appends in the system default encoding; the file must be read back with the same
-        ' encoding.
-        Dim strm As New System.IO.StreamWriter(sysFile, True, System.Text.Encoding.Default)
+        ' Appends in GB2312, the encoding ReadFileToArray reads the book with.
+        Dim strm As New System.IO.StreamWriter(sysFile, True, System.Text.Encoding.GetEncoding("gb2312"))
         strm.WriteLine(xsjb)
         strm.Close()
         mnuText.Text = "熟词加入成功！" : PlaySx(My.Resources.咚咚咚)
@@ -361,8 +361,8 @@ SCLOOP:                 Idx1 = Int(Rnd() * (sum))
                 End If
             End If
         Next
-        ' Appends in the system default encoding, like the known-word list.
-        Dim strm As New System.IO.StreamWriter(sysFile, True, System.Text.Encoding.Default)
+        ' Appends in GB2312, like the known-word list.
+        Dim strm As New System.IO.StreamWriter(sysFile, True, System.Text.Encoding.GetEncoding("gb2312"))
         strm.WriteLine(xsjb)
         strm.Close()
         mnuText.Text = "生词加入成功！" : PlaySx(My.Resources.咚咚咚)

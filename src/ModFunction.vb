@@ -179,6 +179,15 @@ FH1:
         myStream.Dispose()
         Return bmImg
     End Function
+    ''' <summary>
+    ''' Saves an image through a file stream, as GetImgForArray reads one, so the program's
+    ''' backslash paths reach the file system's path mapping.
+    ''' </summary>
+    Public Sub SaveImageFile(ByVal img As Image, ByVal fileName As String, ByVal format As System.Drawing.Imaging.ImageFormat)
+        Using fs As New FileStream(fileName, FileMode.Create)
+            img.Save(fs, format)
+        End Using
+    End Sub
     Public Function GetImgForArray(ByVal PicFile As String) As Bitmap
         Dim MyImg As Bitmap = Nothing
         If File.Exists(PicFile) = True Then

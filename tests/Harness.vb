@@ -20,7 +20,7 @@ Public Module Harness
             If started Then Return
             started = True
         End SyncLock
-        Dim src As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src"))
+        Dim src As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location), "../../../../src"))
         WorkDir = Path.Combine(Path.GetTempPath(), "dcyy-tests-" & Guid.NewGuid().ToString("N"))
         CopyDir(Path.Combine(src, "data"), Path.Combine(WorkDir, "data"))
         CopyDir(Path.Combine(src, "image"), Path.Combine(WorkDir, "image"))
@@ -69,8 +69,15 @@ Public Module Harness
 
     ''' <summary>Calls a form's own event handler by name, as its control would.</summary>
     Public Sub Raise(ByVal target As Object, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
-        Ui(Sub() target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, {target, If(e, EventArgs.Empty)}))
+        Ui(Sub() target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, {SenderOf(target, handler), If(e, EventArgs.Empty)}))
     End Sub
+
+    ''' <summary>The control whose event the handler serves, such as mnuDc for mnuDc_Click.</summary>
+    Public Function SenderOf(ByVal target As Object, ByVal handler As String) As Object
+        ' WithEvents fields are properties in the compiled form.
+        Dim control As PropertyInfo = target.GetType().GetProperty(handler.Substring(0, handler.LastIndexOf("_"c)), BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        Return If(control Is Nothing, target, control.GetValue(target))
+    End Function
 
     ''' <summary>Selects the tree node with the path, such as "词缀\词根".</summary>
     Public Sub SelectNode(ByVal fullPath As String)
@@ -81,6 +88,8 @@ Public Module Harness
                    node = nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
                    nodes = node.Nodes
                Next
+               ' A click raises NodeMouseClick before the node is selected.
+               GetType(Form1).GetMethod("TreeView1_NodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Sub_Main.MeForm, {Sub_Main.MeForm.TreeView1, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
                Sub_Main.MeForm.TreeView1.SelectedNode = node
            End Sub)
     End Sub
@@ -93,5 +102,56 @@ Public Module Harness
 
     Public Function ListItems() As List(Of String)
         Return Ui(Function() Sub_Main.MeForm.ListBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)).ToList())
+    End Function
+End Module
+
+Public Module FormAccess
+    ''' <summary>Reads a private field of the main window, such as sjtpjs or xzjg.</summary>
+    Public Function Field(ByVal name As String) As Object
+        Return GetType(Form1).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Sub_Main.MeForm)
+    End Function
+
+    ''' <summary>Runs Timer1_Tick until the condition holds, at most max times.</summary>
+    Public Sub TickUntil(ByVal done As Func(Of Boolean), ByVal max As Integer)
+        Ui(Sub() Sub_Main.MeForm.Timer1.Enabled = False)
+        For i As Integer = 1 To max
+            If Ui(done) Then Return
+            Raise(Sub_Main.MeForm, "Timer1_Tick")
+        Next
+        Assert.True(Ui(done), "the drill did not reach its end")
+    End Sub
+
+    ''' <summary>Starts a handler that opens a modal dialog and returns the dialog once shown.</summary>
+    Public Function OpenDialog(Of T As Form)(ByVal target As Object, ByVal handler As String) As T
+        Sub_Main.MeForm.BeginInvoke(Sub()
+                                        Try
+                                            target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {SenderOf(target, handler), EventArgs.Empty})
+                                        Catch ex As Exception
+                                            Console.Error.WriteLine(ex.ToString())
+                                        End Try
+                                    End Sub)
+        For i As Integer = 1 To 100
+            Dim dialog As T = Ui(Function() Application.OpenForms.OfType(Of T).FirstOrDefault())
+            If dialog IsNot Nothing Then Return dialog
+            Threading.Thread.Sleep(100)
+        Next
+        Throw New TimeoutException(GetType(T).Name)
+    End Function
+
+    ''' <summary>Captures what the stand-in speaker says while the action runs.</summary>
+    Public Function Spoken(ByVal action As Action) As String
+        Dim said As New StringWriter
+        Dim out As TextWriter = Console.Out
+        Console.SetOut(said)
+        Try
+            action()
+        Finally
+            Console.SetOut(out)
+        End Try
+        Return said.ToString()
+    End Function
+
+    Public Function Mouse(ByVal x As Integer, ByVal y As Integer, Optional ByVal button As MouseButtons = MouseButtons.None) As MouseEventArgs
+        Return New MouseEventArgs(button, 1, x, y, 0)
     End Function
 End Module

@@ -4,9 +4,10 @@ set -e
 cd "$(dirname "$0")/.."
 dotnet build tests/dcyy.tests.vbproj -nologo -v q
 mono tools/mkdata/bin/Debug/net48/mkdata.exe tools/tables src/data
+rm -f /tmp/dcyy-tests.xml
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 set +e
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" tests/bin/Debug/net48/dcyy.tests.dll -noshadow -parallel none -xml /tmp/dcyy-tests.xml
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" tests/bin/Debug/net48/dcyy.tests.dll -noshadow -noappdomain -parallel none -xml /tmp/dcyy-tests.xml
 code=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
