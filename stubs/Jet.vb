@@ -1,6 +1,7 @@
 ' Stand-in for Jet OLE DB (Microsoft.Jet.OLEDB.4.0), which Mono does not implement: it opens the
 ' connection string's Data Source file as an SQLite database and runs the program's Access SQL as
 ' it is, with the Access functions SQLite lacks (len, right, mid) registered.
+Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Namespace Jet
@@ -31,7 +32,8 @@ Namespace Jet
         Private ReadOnly adapter As SqliteDataAdapter
 
         Public Sub New(sql As String, connection As OleDbConnection)
-            adapter = New SqliteDataAdapter(sql, connection.Connection)
+            ' RIGHT is a join keyword in SQLite, so the Access function is called by its quoted name.
+            adapter = New SqliteDataAdapter(Regex.Replace(sql, "\bright\s*\(", """right""(", RegexOptions.IgnoreCase), connection.Connection)
         End Sub
 
         Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
