@@ -1,0 +1,91 @@
+Imports System.Drawing
+Imports Microsoft.Win32
+
+Public Class DesktopTests
+    Public Sub New()
+        Harness.Start()
+    End Sub
+
+    Private ReadOnly Property Main As Form1
+        Get
+            Return Sub_Main.MeForm
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub RegistrationShowsTheMachineCodeChecksTheFormAndIsRefused()
+        Raise(Main, "mnuReg_Click")
+        Dim form As FormUp = Ui(Function() Application.OpenForms.OfType(Of FormUp).First())
+        Ui(Sub() Application.DoEvents())
+        Dim code As String = Ui(Function() form.TextBox2.Text)
+        Assert.Matches("^[0-9]+$", code)
+        Assert.Equal(code, ModFunction.GetMachineId())
+        Dim submit = Function(mail As String, region As Integer) As String
+                         Messages.Clear()
+                         Ui(Sub()
+                                form.TextBox1.Text = mail
+                                form.ListBox1.SelectedIndex = region
+                                form.Button1.PerformClick()
+                            End Sub)
+                         Return Messages.LastOrDefault()
+                     End Function
+        Assert.Equal("请写上你的邮箱名称！", submit("", 0))
+        Assert.Equal("邮箱地址格式不对！", submit("user.example.org", 0))
+        Assert.Equal("邮箱地址格式不对！", submit("user@example", 0))
+        Assert.Equal("请选择用户所在地区！", submit("user@example.org", -1))
+        Assert.Null(submit("user@example.org", 0))
+        Assert.NotEqual("提交成功,重启本软件即可！", Ui(Function() form.TextBox2.Text))
+        Assert.True(Ui(Function() Main.mnuReg.Enabled))
+        Assert.False(File.Exists(Path.Combine(WorkDir, code & ".txt")))
+        Ui(Sub() form.Close())
+    End Sub
+
+    Private Function Wallpaper() As String
+        Using desktop As RegistryKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop")
+            Return CStr(desktop.GetValue("Wallpaper"))
+        End Using
+    End Function
+
+    Private Sub SetWallpaper(ByVal file As String)
+        Using desktop As RegistryKey = Registry.CurrentUser.CreateSubKey("Control Panel\Desktop")
+            desktop.SetValue("Wallpaper", file)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DesktopWordBoardDrawsTheNoteBookOntoTheWallpaper()
+        Dim paper As String = Path.Combine(WorkDir, "wallpaper.jpg")
+        Using blank As New Bitmap(400, 300)
+            Graphics.FromImage(blank).Clear(Color.White)
+            blank.Save(paper, Imaging.ImageFormat.Jpeg)
+        End Using
+        SetWallpaper(paper)
+        Raise(Main, "mnuZmdc_Click")
+        Dim board As String = Path.Combine(WorkDir, "wallpaper_new.bmp")
+        Assert.Equal(board, Wallpaper())
+        Ui(Sub() Main.WindowState = FormWindowState.Normal)
+        Using drawn As New Bitmap(board)
+            ' The blue panel holds the words at the right edge: eight words and five header lines.
+            Dim panel As Color = drawn.GetPixel(Sub_Main.SW0 - 20, 13 * 30 - 20)
+            Assert.True(panel.B > panel.R + 50, "blue panel")
+            Dim below As Color = drawn.GetPixel(Sub_Main.SW0 - 20, 13 * 30 + 20)
+            Assert.Equal(below.R, below.B)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CurrentPictureBecomesTheWallpaperOnlyWhenTheWordHasOne()
+        Dim paper As String = Path.Combine(WorkDir, "paper.bmp")
+        File.WriteAllBytes(paper, {0})
+        SetWallpaper(paper)
+        Sub_Main.strCm = "apple"
+        Raise(Main, "mnuSetBz_Click")
+        Using wall As New Bitmap(paper)
+            Assert.Equal(640, wall.Width)
+        End Using
+        Assert.NotEqual("设置桌面背景失败！", Ui(Function() Main.mnuText.Text))
+        Sub_Main.strCm = "nopicture"
+        Raise(Main, "mnuSetBz_Click")
+        Assert.Equal("设置桌面背景失败！", Ui(Function() Main.mnuText.Text))
+    End Sub
+End Class
