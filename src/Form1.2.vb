@@ -37,7 +37,7 @@ Partial Public Class Form1
             Dim sjsb As String = ReadXml(ini, "识记教材", "title")
             mnuCobSjsb.Text = sjsb
             ' The chosen textbook is also kept in SjSb, not only shown in the combo box.
-            SjSb = sjsb
+            Sub_Main.SjSb = sjsb
 
             sjsb = ReadXml(ini, "读音速度", "title")
             mnuCobSd.Text = sjsb

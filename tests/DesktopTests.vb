@@ -21,13 +21,13 @@ Public Class DesktopTests
         Assert.Matches("^[0-9]+$", code)
         Assert.Equal(code, ModFunction.GetMachineId())
         Dim submit = Function(mail As String, region As Integer) As String
-                         Messages.Clear()
+                         Dim before As Integer = Messages.Count
                          Ui(Sub()
                                 form.TextBox1.Text = mail
                                 form.ListBox1.SelectedIndex = region
                                 form.Button1.PerformClick()
                             End Sub)
-                         Return Messages.LastOrDefault()
+                         Return Messages.Skip(before).LastOrDefault()
                      End Function
         Assert.Equal("请写上你的邮箱名称！", submit("", 0))
         Assert.Equal("邮箱地址格式不对！", submit("user.example.org", 0))
@@ -64,11 +64,14 @@ Public Class DesktopTests
         Dim board As String = Path.Combine(WorkDir, "wallpaper_new.bmp")
         Assert.Equal(board, Wallpaper())
         Ui(Sub() Main.WindowState = FormWindowState.Normal)
+        Dim lines() As String = Nothing
+        ModFunction.ReadFileToArray(Path.Combine(WorkDir, "data", "xcb.txt"), lines)
+        Dim height As Integer = 30 * Math.Min(20, lines.Length)
         Using drawn As New Bitmap(board)
-            ' The blue panel holds the words at the right edge: eight words and five header lines.
-            Dim panel As Color = drawn.GetPixel(Sub_Main.SW0 - 20, 13 * 30 - 20)
+            ' The blue panel at the right edge holds one line of the book for every 30 pixels.
+            Dim panel As Color = drawn.GetPixel(Sub_Main.SW0 - 20, height - 20)
             Assert.True(panel.B > panel.R + 50, "blue panel")
-            Dim below As Color = drawn.GetPixel(Sub_Main.SW0 - 20, 13 * 30 + 20)
+            Dim below As Color = drawn.GetPixel(Sub_Main.SW0 - 20, height + 20)
             Assert.Equal(below.R, below.B)
         End Using
     End Sub

@@ -40,7 +40,8 @@ Public Module Harness
             If Now > deadline Then Throw New TimeoutException("the program did not start")
             Thread.Sleep(200)
         Loop
-        Ui(Sub() Application.DoEvents())
+        ' ProgramRun looks for a separately started program's window by its title.
+        Ui(Sub() Sub_Main.MeForm.Text = "dcyy under test")
     End Sub
 
     Private Sub CopyDir(ByVal from As String, ByVal target As String)
