@@ -2,15 +2,7 @@ Imports System.Drawing
 Imports Microsoft.Win32
 
 Public Class DesktopTests
-    Public Sub New()
-        Harness.Start()
-    End Sub
-
-    Private ReadOnly Property Main As Form1
-        Get
-            Return Sub_Main.MeForm
-        End Get
-    End Property
+    Inherits ProgramTest
 
     <Fact>
     Public Sub RegistrationShowsTheMachineCodeChecksTheFormAndIsRefused()

@@ -25,6 +25,8 @@ Public Module Harness
         CopyDir(Path.Combine(src, "data"), Path.Combine(WorkDir, "data"))
         CopyDir(Path.Combine(src, "image"), Path.Combine(WorkDir, "image"))
         Directory.SetCurrentDirectory(WorkDir)
+        ' The program's web addresses go through a closed port of this machine, so they fail at once.
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
         Dim uiThread As New Thread(Sub()
                                  Dim answerer As New Windows.Forms.Timer With {.Interval = 100}
                                  AddHandler answerer.Tick, AddressOf AnswerBoxes
@@ -105,6 +107,19 @@ Public Module Harness
         Return Ui(Function() Sub_Main.MeForm.ListBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)).ToList())
     End Function
 End Module
+
+''' <summary>A test class of the running program: the program is started before its first test.</summary>
+Public MustInherit Class ProgramTest
+    Protected Sub New()
+        Harness.Start()
+    End Sub
+
+    Protected ReadOnly Property Main As Form1
+        Get
+            Return Sub_Main.MeForm
+        End Get
+    End Property
+End Class
 
 Public Module FormAccess
     ''' <summary>Reads a private field of the main window, such as sjtpjs or xzjg.</summary>

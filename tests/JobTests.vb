@@ -1,13 +1,5 @@
 Public Class JobTests
-    Public Sub New()
-        Harness.Start()
-    End Sub
-
-    Private ReadOnly Property Main As Form1
-        Get
-            Return Sub_Main.MeForm
-        End Get
-    End Property
+    Inherits ProgramTest
 
     Private Function Words() As List(Of String)
         Return ListItems().Select(Function(i) i.Split({"  "}, StringSplitOptions.None)(0)).ToList()

@@ -1,15 +1,7 @@
 Imports System.Drawing
 
 Public Class ListTests
-    Public Sub New()
-        Harness.Start()
-    End Sub
-
-    Private ReadOnly Property Main As Form1
-        Get
-            Return Sub_Main.MeForm
-        End Get
-    End Property
+    Inherits ProgramTest
 
     <Fact>
     Public Sub SelectedRootDrawsItsCardWithExampleWords()

@@ -1,15 +1,7 @@
 Imports System.Xml
 
 Public Class SettingsTests
-    Public Sub New()
-        Harness.Start()
-    End Sub
-
-    Private ReadOnly Property Main As Form1
-        Get
-            Return Sub_Main.MeForm
-        End Get
-    End Property
+    Inherits ProgramTest
 
     Private Function Config(ByVal genre As String) As String
         Return ModFunction.ReadXml(Path.Combine(WorkDir, "data", "config.xml"), genre, "title")

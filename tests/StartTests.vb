@@ -1,7 +1,5 @@
 Public Class StartTests
-    Public Sub New()
-        Harness.Start()
-    End Sub
+    Inherits ProgramTest
 
     <Fact>
     Public Sub StartAsksAboutTheNetworkAndLoadsTheFourTables()
