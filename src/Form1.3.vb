@@ -508,9 +508,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub mnuCqbjt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCqbjt.Click
-        Dim ndText, strUrl, strCzt() As String
-        Dim intCml As Integer
-        Dim KnowF As Boolean
 
         Dim ppNode As String = Nothing
         If Not TreeView1.SelectedNode.Parent Is Nothing Then
@@ -536,26 +533,35 @@ Partial Public Class Form1
             End Try
         Next
 
-        intCml = ListBox1.SelectedIndex
-        ndText = arrCk(intCml, 1)
-
-        Dim CmStr As String
-
-        strCzt = Nothing
-        KnowF = CyFc(ndText, strCzt)
-
-        If KnowF Then
-            CmStr = strCzt(0)
-        Else
-            CmStr = strCm
-        End If
-
-        ' The search word is percent-encoded from GB2312 bytes, not UTF-8.
-        strUrl = System.Web.HttpUtility.UrlEncode(CmStr, System.Text.Encoding.GetEncoding("GB2312"))
-        CmStr = "http://image.baidu.com/i?lm=3&tn=baiduimage&ct=201326592&cl=2&word=" & strUrl & "&s=0#pn=0"
-        WebBrowser1.Navigate(CmStr)
+        WebBrowser1.Navigate(ImgSearchUrl(ListBox1.SelectedIndex))
 
     End Sub
+
+    ''' <summary>
+    ''' The picture search address for a list row: the first term of its meaning, or else strCm.
+    ''' </summary>
+    Private Function ImgSearchUrl(ByVal listIndex As Integer) As String
+        Dim strCzt() As String = Nothing
+        Dim CmStr As String = strCm
+        If CyFc(arrCk(listIndex, 1), strCzt) Then CmStr = strCzt(0)
+        ' The search word is percent-encoded from GB2312 bytes, not UTF-8.
+        Return "http://image.baidu.com/i?lm=3&tn=baiduimage&ct=201326592&cl=2&word=" & System.Web.HttpUtility.UrlEncode(CmStr, System.Text.Encoding.GetEncoding("GB2312")) & "&s=0#pn=0"
+    End Function
+
+    ''' <summary>
+    ''' The chosen online dictionary's address for a word; Nothing for any other choice.
+    ''' </summary>
+    Private Function DictUrl(ByVal word As String) As String
+        Select Case mnuCobcd.Text
+            Case "百度词典"
+                Return "http://dict.baidu.com/s?wd=" & word & "&f=3"
+            Case "搜搜词典"
+                Return "http://dict.soso.com/q?sc=dict&ch=w.ptl&w=" & word
+            Case "必应词典"
+                Return "http://dict.bing.com.cn/#" & word
+        End Select
+        Return Nothing
+    End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim ndText As String = mnuText.Text

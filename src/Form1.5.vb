@@ -139,19 +139,8 @@ Partial Public Class Form1
             PictureBox1.Image = pictureTextImg
             ProgressBar1.Value = 100
             '启动网络
-            Dim strNr As String = mnuCobcd.Text
-            Dim strURL As String = Nothing
-            ' Any other dictionary choice leaves strURL as Nothing.
-            Select Case strNr
-                Case "百度词典"
-                    strURL = "http://dict.baidu.com/s?wd=" & pcky & "&f=3"
-                Case "搜搜词典"
-                    strURL = "http://dict.soso.com/q?sc=dict&ch=w.ptl&w=" & pcky
-                Case "必应词典"
-                    strURL = "http://dict.bing.com.cn/#" & pcky
-            End Select
             WebBrowser2.Width = 240
-            WebBrowser2.Navigate(strURL)
+            WebBrowser2.Navigate(DictUrl(pcky))
             ProgressBar1.Value = 0
             ' The analysis path ends here and never reaches the category search below.
             Exit Sub

@@ -652,10 +652,7 @@ A1:         gpg.DrawImage(myBitmapImg, 0, 0)
             imgDownloadOk = True
         ElseIf netLink Then
             imgDownloadOk = False
-            Dim strCzt() As String = Nothing
-            Dim CmStr As String = strCm
-            If CyFc(arrCk(idx, 1), strCzt) Then CmStr = strCzt(0)
-            WebBrowser3.Navigate("http://image.baidu.com/i?lm=3&tn=baiduimage&ct=201326592&cl=2&word=" & System.Web.HttpUtility.UrlEncode(CmStr, System.Text.Encoding.GetEncoding("GB2312")) & "&s=0#pn=0")
+            WebBrowser3.Navigate(ImgSearchUrl(idx))
         Else
             imgDownloadOk = True
         End If
@@ -663,13 +660,7 @@ A1:         gpg.DrawImage(myBitmapImg, 0, 0)
             ' Timer1_Tick and PictureBox1_Click read the meanings 1-based, in list order.
             sjdclb.Add(arrCk(idx, 1))
             MyVoice.Speak(strCm, SpeechVoiceSpeakFlags.SVSFlagsAsync)
-            If netLink Then
-                Select Case mnuCobcd.Text
-                    Case "百度词典" : WebBrowser2.Navigate("http://dict.baidu.com/s?wd=" & strCm & "&f=3")
-                    Case "搜搜词典" : WebBrowser2.Navigate("http://dict.soso.com/q?sc=dict&ch=w.ptl&w=" & strCm)
-                    Case "必应词典" : WebBrowser2.Navigate("http://dict.bing.com.cn/#" & strCm)
-                End Select
-            End If
+            If netLink Then WebBrowser2.Navigate(DictUrl(strCm))
             If idx = ListBox1.Items.Count - 1 Then
                 mnuDz.Enabled = True : mnuKj.Enabled = True : mnuTj.Enabled = True : mnuKs.Enabled = True
                 mnuKz.Enabled = True : mnuCc.Enabled = True : mnuZz.Enabled = True
