@@ -9,6 +9,8 @@ Imports System.Threading
 ''' </summary>
 Public Module Harness
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Exceptions the program's event handlers threw on the UI thread.</summary>
+    Public ReadOnly Errors As New List(Of Exception)
     ''' <summary>The button the next message boxes get: Yes, No or OK.</summary>
     Public Answer As String = "Yes"
     Public WorkDir As String
@@ -31,6 +33,8 @@ Public Module Harness
                                  Dim answerer As New Windows.Forms.Timer With {.Interval = 100}
                                  AddHandler answerer.Tick, AddressOf AnswerBoxes
                                  answerer.Start()
+                                 ' Recorded instead of shown in an error dialog that would block the UI thread.
+                                 AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
                                  Sub_Main.main()
                              End Sub)
         uiThread.IsBackground = True
@@ -110,8 +114,17 @@ End Module
 
 ''' <summary>A test class of the running program: the program is started before its first test.</summary>
 Public MustInherit Class ProgramTest
+    Implements IDisposable
+
     Protected Sub New()
         Harness.Start()
+    End Sub
+
+    ''' <summary>An exception a handler threw during the test fails it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim thrown As Exception() = Errors.ToArray()
+        Errors.Clear()
+        If thrown.Length > 0 Then Throw New AggregateException(thrown)
     End Sub
 
     Protected ReadOnly Property Main As Form1

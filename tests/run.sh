@@ -7,7 +7,7 @@ mono tools/mkdata/bin/Debug/net48/mkdata.exe tools/tables src/data
 rm -f /tmp/dcyy-tests.xml
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 set +e
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" tests/bin/Debug/net48/dcyy.tests.dll -noshadow -noappdomain -parallel none -xml /tmp/dcyy-tests.xml
+ALSA_CONFIG_PATH="$PWD/stubs/asound.conf" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" tests/bin/Debug/net48/dcyy.tests.dll -noshadow -noappdomain -parallel none -xml /tmp/dcyy-tests.xml
 python3 - <<'PY'
 import sys
 import xml.etree.ElementTree as ET
