@@ -705,6 +705,7 @@ Partial Class Form1
         '
         'mnuText
         '
+        Me.mnuText.AutoSize = False
         Me.mnuText.BackColor = System.Drawing.Color.White
         Me.mnuText.Enabled = False
         Me.mnuText.Name = "mnuText"

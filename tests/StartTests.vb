@@ -24,4 +24,10 @@ Public Class StartTests
         Search("p")
         Assert.Equal({"port  拿，运", "press  压", "pos  放置"}, ListItems())
     End Sub
+
+    <Fact>
+    Public Sub ProgressBarLeavesTheMenuItemsFreeAfterTheMenuLaysOutAgain()
+        SelectNode("识记\任意单词")
+        Assert.True(Ui(Function() Main.ProgressBar1.Left >= Main.mnuXyg.Bounds.Right))
+    End Sub
 End Class
