@@ -23,25 +23,27 @@ Public Class ClsZip
             If My.Computer.FileSystem.FileExists(SourceFile) = False Then
                 Throw New System.Exception("要压缩的文件【" & SourceFile & "】不存在")
             End If
-            Dim MyZipStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(System.IO.File.Create(TargetFile))
-            MyZipStream.SetLevel(9)
-            Dim File As String = SourceFile
-            Dim oFile As New oFile(SourceFile)
-            Dim oFileStream As IO.FileStream = IO.File.OpenRead(File)
+            Using MyZipStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(System.IO.File.Create(TargetFile))
+                MyZipStream.SetLevel(9)
+                Dim File As String = SourceFile
+                Dim oFile As New oFile(SourceFile)
+                Using oFileStream As IO.FileStream = IO.File.OpenRead(File)
 
-            ' The whole file is read into one buffer, so its length must fit in an Integer; an
-            ' empty file gives a zero-length array.
-            Dim b(CInt(oFileStream.Length - 1)) As Byte
-            oFileStream.Read(b, 0, b.Length)
-            Dim ZipEntry As New ICSharpCode.SharpZipLib.Zip.ZipEntry(oFile.FileName & "." & oFile.Exten)
-            ZipEntry.DateTime = Date.Now
-            ' Size is set before PutNextEntry so the entry header records the real length.
-            ZipEntry.Size = oFileStream.Length
-            oFileStream.Close()
-            MyZipStream.PutNextEntry(ZipEntry)
-            MyZipStream.Write(b, 0, b.Length)
-            MyZipStream.Finish()
-            MyZipStream.Close()
+                    ' The whole file is read into one buffer, so its length must fit in an Integer; an
+                    ' empty file gives a zero-length array.
+                    Dim b(CInt(oFileStream.Length - 1)) As Byte
+                    oFileStream.Read(b, 0, b.Length)
+                    Dim ZipEntry As New ICSharpCode.SharpZipLib.Zip.ZipEntry(oFile.FileName & "." & oFile.Exten)
+                    ZipEntry.DateTime = Date.Now
+                    ' Size is set before PutNextEntry so the entry header records the real length.
+                    ZipEntry.Size = oFileStream.Length
+                    oFileStream.Close()
+                    MyZipStream.PutNextEntry(ZipEntry)
+                    MyZipStream.Write(b, 0, b.Length)
+                    MyZipStream.Finish()
+                    MyZipStream.Close()
+                End Using
+            End Using
             Return True
         Catch ex As System.Exception
             Throw New System.Exception("未知错误！")

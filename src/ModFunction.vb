@@ -60,6 +60,7 @@ Module ModFunction
             g.SmoothingMode = SmoothingMode.HighQuality
             g.DrawImage(originalImage, New Rectangle(0, 0, newWidth, newHeight), New Rectangle(0, 0, originalWidth, originalHeight), System.Drawing.GraphicsUnit.Pixel)
             g.Dispose()
+            originalImage.Dispose()
             originalBitmap = thumbBitmap
         Catch ex As Exception
             Dim bitmap2 As New Bitmap(100, &H50)
@@ -175,7 +176,10 @@ FH1:
 
         Dim myStream As New MemoryStream
         myStream.Write(theImage, 0, theImage.Length)
-        Dim bmImg As New Bitmap(myStream)
+        Dim bmImg As Bitmap
+        Using streamImg As New Bitmap(myStream)
+            bmImg = New Bitmap(streamImg)
+        End Using
         myStream.Dispose()
         Return bmImg
     End Function
@@ -193,7 +197,9 @@ FH1:
         If File.Exists(PicFile) = True Then
             Try
                 Dim picStream As New FileStream(PicFile, FileMode.Open, FileAccess.Read)
-                MyImg = Image.FromStream(picStream)
+                Using streamImg As Image = Image.FromStream(picStream)
+                    MyImg = New Bitmap(streamImg)
+                End Using
                 picStream.Close()
                 picStream = Nothing
             Catch ex As Exception
@@ -248,10 +254,12 @@ FH1:
         If File.Exists(mbImgFile) = True Then File.Delete(mbImgFile)
         Try
             objBitmap.Save(mbImgFile, jpgEncoder, jpgCoderParams)
+        Catch ex As Exception
+            Return False
+        Finally
             objBitmap.Dispose()
             iSF.Dispose()
             objImage.Dispose()
-        Catch ex As Exception
         End Try
 
         Return True
@@ -262,13 +270,15 @@ FH1:
 
             Dim imgRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(realUrl), HttpWebRequest)
             imgRequest.Method = "GET"
-            Dim imgResponse As System.Net.HttpWebResponse = CType(imgRequest.GetResponse, HttpWebResponse)
-            imgRequest.KeepAlive = False
+            Using imgResponse As System.Net.HttpWebResponse = CType(imgRequest.GetResponse, HttpWebResponse)
+                imgRequest.KeepAlive = False
 
-            Dim mystreamreader As New StreamReader(imgResponse.GetResponseStream(), System.Text.Encoding.GetEncoding("GB2312"))
-            Dim Mycontent As String = mystreamreader.ReadToEnd
+                Using mystreamreader As New StreamReader(imgResponse.GetResponseStream(), System.Text.Encoding.GetEncoding("GB2312"))
+                    Dim Mycontent As String = mystreamreader.ReadToEnd
 
-            Return Mycontent
+                    Return Mycontent
+                End Using
+            End Using
 
         Catch ex As Exception
             Return Nothing
@@ -283,6 +293,7 @@ FH1:
         req.Timeout = 5000
         Try
             Dim rep As System.Net.WebResponse = req.GetResponse()
+            rep.Close()
             Return True
         Catch ex As Exception
             Return False
@@ -323,7 +334,7 @@ FH1:
     '=================================================================
     Public Function DataJoin(ByVal strSql As String, ByVal strSjkName As String, ByVal strTabName As String, ByVal strPass As String, ByVal intTableNo As Byte, ByVal strType As String) As Boolean
         Dim dirfolder As String
-        dirfolder = VB.FileSystem.Dir() + "music_dhx\sx\rw\"
+        dirfolder = Sub_Main.DirPath + "music_dhx\sx\rw\"
         Dim myAdapter As OleDbDataAdapter
         Try
 
@@ -615,7 +626,7 @@ FH1:
                 strKc = Mid(strColor, locKnownPos + 1)
                 For locKnownPos = 0 To UBound(kcolor)
                     '再转换颜色
-                    If InStr(kcolor(locKnownPos).ToString, strKc) > 0 Then
+                    If kcolor(locKnownPos).ToString = strKc Then
                         Exit For
                     End If
                 Next
@@ -895,6 +906,8 @@ FH1:
         stringResult(0) = (1 + intMax).ToString
         If intMax = 0 Then
             intNr = strZj
+            stringResult(1) = Len(strZj).ToString
+            stringResult(2) = intNr
         Else
             intNr = Nothing
             For i = 1 To intMax + 1
@@ -1170,6 +1183,7 @@ FH1:
         Dim grpText As Graphics = Sub_Main.MeForm.PictureBox1.CreateGraphics
         Dim tmpSize As SizeF
         tmpSize = grpText.MeasureString(strText, fntWord)
+        grpText.Dispose()
         Return New Size(tmpSize.Width, tmpSize.Height)
 
     End Function
@@ -1200,44 +1214,48 @@ FH1:
 
             Select Case MyWay
                 Case "in"
-                    Dim srtmStreamMy As New System.IO.FileStream(MyFile, FileMode.Open, FileAccess.Read)
-                    mibFile = Mid(MyFile, 1, the) + Mid(xiaoFile, 1, theDian - 1) + "mi" + Mid(xiaoFile, theDian)
-                    Dim strmStreamMi As New System.IO.FileStream(mibFile, IO.FileMode.OpenOrCreate, FileAccess.Write)
-                    strmStreamMi.SetLength(0)
-                    byStart = 0
-                    byFinish = srtmStreamMy.Length
-                    Dim crstream As New System.Security.Cryptography.CryptoStream(strmStreamMi, Extent.CreateEncryptor(key2, key1), System.Security.Cryptography.CryptoStreamMode.Write)
+                    Using srtmStreamMy As New System.IO.FileStream(MyFile, FileMode.Open, FileAccess.Read)
+                        mibFile = Mid(MyFile, 1, the) + Mid(xiaoFile, 1, theDian - 1) + "mi" + Mid(xiaoFile, theDian)
+                        Using strmStreamMi As New System.IO.FileStream(mibFile, IO.FileMode.OpenOrCreate, FileAccess.Write)
+                            strmStreamMi.SetLength(0)
+                            byStart = 0
+                            byFinish = srtmStreamMy.Length
+                            Dim crstream As New System.Security.Cryptography.CryptoStream(strmStreamMi, Extent.CreateEncryptor(key2, key1), System.Security.Cryptography.CryptoStreamMode.Write)
 
-                    While (byStart < byFinish)                  '   循环读取 
-                        Dim readSize As Integer
-                        readSize = srtmStreamMy.Read(byTear, 0, 100) '   读取数据 
-                        crstream.Write(byTear, 0, readSize)                '   写入数据 
-                        byStart = byStart + readSize                   '   下次起点 
-                    End While
-                    crstream.Close()                                             '   关闭流对象 
-                    srtmStreamMy.Close()
-                    strmStreamMi.Close()
+                            While (byStart < byFinish)                  '   循环读取 
+                                Dim readSize As Integer
+                                readSize = srtmStreamMy.Read(byTear, 0, 100) '   读取数据 
+                                crstream.Write(byTear, 0, readSize)                '   写入数据 
+                                byStart = byStart + readSize                   '   下次起点 
+                            End While
+                            crstream.Close()                                             '   关闭流对象 
+                            srtmStreamMy.Close()
+                            strmStreamMi.Close()
+                        End Using
+                    End Using
                 Case "out"
-                    Dim strmStreamMi As New System.IO.FileStream(MyFile, FileMode.Open, FileAccess.Read)
-                    mianFile = Mid(MyFile, 1, the) + Mid(xiaoFile, 1, theDian - 1) + "me" + Mid(xiaoFile, theDian)
-                    Dim strmStreamMy As New System.IO.FileStream(mianFile, IO.FileMode.OpenOrCreate, FileAccess.Write)
-                    strmStreamMy.SetLength(0)
-                    byFinish = strmStreamMi.Length
-                    byStart = 0
-                    Dim crstream As New System.Security.Cryptography.CryptoStream(strmStreamMy, Extent.CreateDecryptor(key2, key1), System.Security.Cryptography.CryptoStreamMode.Write)
+                    Using strmStreamMi As New System.IO.FileStream(MyFile, FileMode.Open, FileAccess.Read)
+                        mianFile = Mid(MyFile, 1, the) + Mid(xiaoFile, 1, theDian - 1) + "me" + Mid(xiaoFile, theDian)
+                        Using strmStreamMy As New System.IO.FileStream(mianFile, IO.FileMode.OpenOrCreate, FileAccess.Write)
+                            strmStreamMy.SetLength(0)
+                            byFinish = strmStreamMi.Length
+                            byStart = 0
+                            Dim crstream As New System.Security.Cryptography.CryptoStream(strmStreamMy, Extent.CreateDecryptor(key2, key1), System.Security.Cryptography.CryptoStreamMode.Write)
 
-                    While (byStart < byFinish)                  '   循环读取 
-                        Dim readSize As Integer
-                        readSize = strmStreamMi.Read(byTear, 0, 100) '   读取数据 
-                        crstream.Write(byTear, 0, readSize)                '   写入数据 
-                        byStart = byStart + readSize                   '   下次起点 
-                    End While
-                    crstream.Close()                                             '   关闭流对象 
-                    crstream.Dispose()
-                    strmStreamMy.Close()
-                    strmStreamMy.Dispose()
-                    strmStreamMi.Close()
-                    strmStreamMi.Dispose()
+                            While (byStart < byFinish)                  '   循环读取 
+                                Dim readSize As Integer
+                                readSize = strmStreamMi.Read(byTear, 0, 100) '   读取数据 
+                                crstream.Write(byTear, 0, readSize)                '   写入数据 
+                                byStart = byStart + readSize                   '   下次起点 
+                            End While
+                            crstream.Close()                                             '   关闭流对象 
+                            crstream.Dispose()
+                            strmStreamMy.Close()
+                            strmStreamMy.Dispose()
+                            strmStreamMi.Close()
+                            strmStreamMi.Dispose()
+                        End Using
+                    End Using
             End Select
 
 
@@ -1256,14 +1274,14 @@ FH1:
         Randomize()
         ReDim arrSjs(shrMax - shrMin)
         For i = shrMin To shrMax
-            arrSjs(i) = -1
+            arrSjs(i - shrMin) = -1
         Next
 
         For i = shrMin To shrMax
-re:         int_sjs = shrMin + CShort(Rnd() * shrMax)
+re:         int_sjs = shrMin + CShort(Rnd() * (shrMax - shrMin))
             ev_shrPlace = Array.IndexOf(arrSjs, int_sjs)
             If ev_shrPlace = -1 Then
-                arrSjs(i) = int_sjs
+                arrSjs(i - shrMin) = int_sjs
             Else
                 GoTo re
             End If
@@ -1285,7 +1303,7 @@ re:         int_sjs = shrMin + CShort(Rnd() * shrMax)
         Dim SY, SM, SD, SW As Object '保存年月日
         Dim LY, LM, LD, LT, LS, LW, s As Object
         Dim i, n, LC, dd, p As Object
-        Dim jgws(7), zhjz(99) As Object
+        Dim jgws(7), zhjz(179) As Object
         Dim tgjs(9), dzjs(11), szjs(11), dyxz(30), dyyz(12) As Object
         Dim yj(11) As Object
         jgws(0) = " * "
@@ -1487,6 +1505,86 @@ re:         int_sjs = shrMin + CShort(Rnd() * shrMax)
         zhjz(97) = 1323
         zhjz(98) = 2707
         zhjz(99) = 265877
+        zhjz(100) = 1706
+        zhjz(101) = 2773
+        zhjz(102) = 133557
+        zhjz(103) = 1206
+        zhjz(104) = 398510
+        zhjz(105) = 2638
+        zhjz(106) = 3366
+        zhjz(107) = 335142
+        zhjz(108) = 3411
+        zhjz(109) = 1450
+        zhjz(110) = 200042
+        zhjz(111) = 2413
+        zhjz(112) = 723293
+        zhjz(113) = 1197
+        zhjz(114) = 2637
+        zhjz(115) = 399947
+        zhjz(116) = 3365
+        zhjz(117) = 3410
+        zhjz(118) = 334676
+        zhjz(119) = 2906
+        zhjz(120) = 1389
+        zhjz(121) = 133467
+        zhjz(122) = 1179
+        zhjz(123) = 464023
+        zhjz(124) = 2635
+        zhjz(125) = 2725
+        zhjz(126) = 333477
+        zhjz(127) = 1746
+        zhjz(128) = 2778
+        zhjz(129) = 199350
+        zhjz(130) = 2359
+        zhjz(131) = 526639
+        zhjz(132) = 1175
+        zhjz(133) = 1611
+        zhjz(134) = 396618
+        zhjz(135) = 3749
+        zhjz(136) = 1714
+        zhjz(137) = 267628
+        zhjz(138) = 2734
+        zhjz(139) = 2350
+        zhjz(140) = 203054
+        zhjz(141) = 3222
+        zhjz(142) = 465557
+        zhjz(143) = 3402
+        zhjz(144) = 3493
+        zhjz(145) = 330581
+        zhjz(146) = 1386
+        zhjz(147) = 2669
+        zhjz(148) = 264797
+        zhjz(149) = 1325
+        zhjz(150) = 529707
+        zhjz(151) = 2709
+        zhjz(152) = 2890
+        zhjz(153) = 399018
+        zhjz(154) = 2773
+        zhjz(155) = 1370
+        zhjz(156) = 267450
+        zhjz(157) = 2651
+        zhjz(158) = 1323
+        zhjz(159) = 202023
+        zhjz(160) = 1683
+        zhjz(161) = 462419
+        zhjz(162) = 1706
+        zhjz(163) = 2773
+        zhjz(164) = 330165
+        zhjz(165) = 1206
+        zhjz(166) = 2647
+        zhjz(167) = 264782
+        zhjz(168) = 3366
+        zhjz(169) = 531750
+        zhjz(170) = 3410
+        zhjz(171) = 3498
+        zhjz(172) = 396650
+        zhjz(173) = 1389
+        zhjz(174) = 1198
+        zhjz(175) = 267421
+        zhjz(176) = 2637
+        zhjz(177) = 3349
+        zhjz(178) = 138021
+        zhjz(179) = 3410
         SY = Year(SolarDate)
         SM = Month(SolarDate)
         SD = SolarDate.Day

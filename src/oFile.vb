@@ -66,8 +66,8 @@ Public Class oFile
         ' The extension is the text after the last dot: C:\d\a.b.txt gives Exten "txt", FileName
         ' "a.b", Path "C:\d". With no dot, Exten and FileName both hold the whole name.
         m_Exten = arrFile(arrFile.Length - 1)
-        m_FileName = Replace(strFileName, "." & m_Exten, "")
+        m_FileName = If(arrFile.Length > 1, Left(strFileName, Len(strFileName) - Len(m_Exten) - 1), strFileName)
         '得到文件的路径信息
-        m_Path = Replace(thisFullFileName, "\" & strFileName, "")
+        m_Path = If(arrPath.Length > 1, Left(thisFullFileName, Len(thisFullFileName) - Len(strFileName) - 1), thisFullFileName)
     End Sub
 End Class

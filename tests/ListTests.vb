@@ -82,8 +82,11 @@ Public Class ListTests
         Raise(Main, "mnuKz_Click")
         Ui(Sub() Main.ListBox1.SelectedIndex = 0)
         Assert.NotNull(Ui(Function() Main.PictureBox1.Image))
+        Dim kept As Byte() = File.ReadAllBytes(Path.Combine(WorkDir, "data", "scb.txt"))
         Raise(Main, "mnuCc_Click")
         Dim book As String = File.ReadAllText(Path.Combine(WorkDir, "data", "scb.txt"), System.Text.Encoding.GetEncoding("gb2312"))
+        ' The book as it was, so the note book test can add any word to it.
+        File.WriteAllBytes(Path.Combine(WorkDir, "data", "scb.txt"), kept)
         For Each w As String In words
             Assert.Contains(w & "   " & Sub_Main.arrZhcy(Array.IndexOf(Sub_Main.arrZhcm, w)), book)
         Next
