@@ -293,13 +293,13 @@ Partial Public Class Form1
                     ' Entries keep page order, so the earliest such result wins.
                     If Val(ysurl) < 300 Then
                         BackImgUrl = Mid(ysm, xxStart + 1)
+                        SeekRun = True
+                        tpjs = 0
+                        Dim thread11 As New Thread(AddressOf GetImgForUrl)
+                        thread11.Start()
                         Exit For
                     End If
                 Next
-                SeekRun = True
-                tpjs = 0
-                Dim thread11 As New Thread(AddressOf GetImgForUrl)
-                thread11.Start()
             End If
 
         End If
@@ -322,15 +322,17 @@ Partial Public Class Form1
         Dim myReadBuffer() As Byte
         Dim intSaveLen As Integer, totalSaveLen As Long
 
+        ' This runs on its own thread, so the form's controls are changed through Invoke.
         If Not System.IO.File.Exists(sss) Then
-            ProgressBar1.Visible = True
-            ProgressBar1.Value = 0
+            Me.Invoke(Sub() ProgressBar1.Visible = True)
+            Me.Invoke(Sub() ProgressBar1.Value = 0)
             Try
                 myhttpw = CType(WebRequest.Create(BackImgUrl), HttpWebRequest)
-                myhttpr = CType(myhttpw.GetResponse, HttpWebResponse)
                 myhttpw.Timeout = 8000 ' arg is time in ms
+                myhttpr = CType(myhttpw.GetResponse, HttpWebResponse)
                 ImgLength = myhttpr.ContentLength
-                ProgressBar1.Maximum = ImgLength
+                ' A response without a length (-1) leaves the bar's maximum as it is.
+                If ImgLength > 0 Then Me.Invoke(Sub() ProgressBar1.Maximum = ImgLength)
 
                 '###############################
                 myhttpStream = myhttpr.GetResponseStream
@@ -347,20 +349,26 @@ Partial Public Class Form1
                     fs.Write(myReadBuffer, 0, intSaveLen)
                     intSaveLen = myhttpStream.Read(myReadBuffer, 0, myReadBuffer.Length)
                     totalSaveLen = intSaveLen + totalSaveLen
-                    ProgressBar1.Value = totalSaveLen
+                    Me.Invoke(Sub() ProgressBar1.Value = Math.Min(totalSaveLen, ProgressBar1.Maximum))
                 End While
 
                 fs.Close()
                 myhttpStream.Close()
+                ' A download cut short by a new results page is dropped, so it is neither cached
+                ' nor copied as the word's picture.
+                If intSaveLen > 0 Then System.IO.File.Delete(sss) : imgDownloadOk = True
                 '###############################
             Catch e As Exception
+                ' The part already written is dropped with the file and the response.
+                If fs IsNot Nothing Then fs.Close() : System.IO.File.Delete(sss)
+                If myhttpr IsNot Nothing Then myhttpr.Close()
                 imgDownloadOk = True
-                mnuText.Text = "图片下载失败！"
+                Me.Invoke(Sub() mnuText.Text = "图片下载失败！")
             End Try
 
         Else
             imgDownloadOk = True
-            ProgressBar1.Visible = False
+            Me.Invoke(Sub() ProgressBar1.Visible = False)
             Exit Sub
         End If
 
@@ -387,17 +395,12 @@ Partial Public Class Form1
             DestImg = DirPath + "image\" + Trim(strCm) + ".jpg"
             Try
                 If System.IO.File.Exists(DestImg) Then
-                    ks = New System.IO.FileInfo(DestImg)
-
-                    ' A picture under 10 bytes counts as broken and is replaced. A larger existing
-                    ' picture is kept, so a new download does not overwrite it.
-                    If ks.Length < 10 Then
-                        System.IO.File.Delete(DestImg)
-                        If System.IO.File.Exists(srcImg) Then
-                            System.IO.File.Copy(srcImg, DestImg)
-                        Else
-                            System.IO.File.Copy(sss, DestImg)
-                        End If
+                    ' The new download replaces the word's existing picture.
+                    System.IO.File.Delete(DestImg)
+                    If System.IO.File.Exists(srcImg) Then
+                        System.IO.File.Copy(srcImg, DestImg)
+                    Else
+                        System.IO.File.Copy(sss, DestImg)
                     End If
 
                 Else
@@ -429,10 +432,7 @@ Partial Public Class Form1
             End If
 
             ' The picture is saved in every case but shown only while ListBox1 is enabled.
-            If ListBox1.Enabled Then
-                img11 = ModFunction.GetImgForArray(DestImg)
-                Me.PictureBox1.BackgroundImage = img11
-            End If
+            Me.Invoke(Sub() If ListBox1.Enabled Then Me.PictureBox1.BackgroundImage = ModFunction.GetImgForArray(DestImg))
             ' imgDownloadOk only marks that the attempt ended. It is also set after a failed
             ' download or a cache hit.
             imgDownloadOk = True
@@ -440,7 +440,7 @@ Partial Public Class Form1
 
 
         End If
-        ProgressBar1.Visible = False
+        Me.Invoke(Sub() ProgressBar1.Visible = False)
     End Sub
 
     Private Sub WebBrowser3_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser3.DocumentCompleted
@@ -510,7 +510,9 @@ Partial Public Class Form1
     Private Sub mnuCqbjt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCqbjt.Click
 
         Dim ppNode As String = Nothing
-        If Not TreeView1.SelectedNode.Parent Is Nothing Then
+        ' The picture is searched for the selected list row, so there must be one.
+        If ListBox1.SelectedIndex < 0 Then Exit Sub
+        If TreeView1.SelectedNode IsNot Nothing AndAlso Not TreeView1.SelectedNode.Parent Is Nothing Then
             ppNode = TreeView1.SelectedNode.Parent.Text
 
             ' Re-fetching is refused for words under the 识记 node.
@@ -566,8 +568,9 @@ Partial Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim ndText As String = mnuText.Text
         ' The beep frequency comes from the menu text converted to a number. Text that is not
-        ' numeric, or a value outside 37–32767 Hz, throws. For example, 880 plays 880 Hz for 80
-        ' ms, then 440 Hz for 50 ms.
+        ' numeric beeps nothing; a value outside 37–32767 Hz throws. For example, 880 plays 880 Hz
+        ' for 80 ms, then 440 Hz for 50 ms.
+        If Not IsNumeric(ndText) Then Exit Sub
         Call Console.Beep(ndText, 80)
         Call Console.Beep(ndText / 2, 50)
 
@@ -591,7 +594,6 @@ Partial Public Class Form1
     Private Sub TreeView1_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
         Dim ndText, ndPath As String
         ListBox1.Items.Clear()
-        sjfs = ""
         If Not TreeView1.SelectedNode Is Nothing Then
             ndText = TreeView1.SelectedNode.Text
             ndPath = Nothing
@@ -613,6 +615,7 @@ Partial Public Class Form1
                 Next
             Next
         End If
+        sjfs = ""
 
     End Sub
 

@@ -33,17 +33,17 @@ Partial Public Class Form1
                 If File.Exists(sS) Then
                     Dim bb1 As Boolean = ModFunction.ReadFileToArray(sS, arrL)
                     ' A book with five lines or fewer counts as empty.
-                    If arrL IsNot Nothing And arrL.Length > 5 Then
+                    If arrL IsNot Nothing AndAlso arrL.Length > 5 Then
                         Me.ListBox1.Items.Clear()
                         ' One row per line: column 0 gets the word before the first space and
                         ' column 1 the rest, trimmed, for example "apple 苹果" gives "apple" and
-                        ' "苹果".
+                        ' "苹果"; a line without a space is all word.
                         ReDim arrCk(arrL.Length - 1, 2)
                         ListBox1.Items.AddRange(arrL)
                         For m = 0 To UBound(arrL)
                             Dim sWord As String = arrL(m)
-                            arrCk(m, 0) = Mid(sWord, 1, InStr(sWord, " ") - 1)
-                            arrCk(m, 1) = Trim(Mid(sWord, InStr(sWord, " ")))
+                            arrCk(m, 0) = Mid(sWord, 1, InStr(sWord & " ", " ") - 1)
+                            arrCk(m, 1) = Trim(Mid(sWord, InStr(sWord & " ", " ")))
                         Next
                     Else
                         mnuText.Text = "熟词本中还无内容！"
@@ -61,14 +61,14 @@ Partial Public Class Form1
                 Dim sS As String = DirPath + "data\xcb.txt"
                 If File.Exists(sS) Then
                     Dim bb1 As Boolean = ModFunction.ReadFileToArray(sS, arrL)
-                    If arrL IsNot Nothing And arrL.Length > 5 Then
+                    If arrL IsNot Nothing AndAlso arrL.Length > 5 Then
                         Me.ListBox1.Items.Clear()
                         ReDim arrCk(arrL.Length - 1, 2)
                         ListBox1.Items.AddRange(arrL)
                         For m = 0 To UBound(arrL)
                             Dim sWord As String = arrL(m)
-                            arrCk(m, 0) = Mid(sWord, 1, InStr(sWord, " ") - 1)
-                            arrCk(m, 1) = Trim(Mid(sWord, InStr(sWord, " ")))
+                            arrCk(m, 0) = Mid(sWord, 1, InStr(sWord & " ", " ") - 1)
+                            arrCk(m, 1) = Trim(Mid(sWord, InStr(sWord & " ", " ")))
                         Next
                     Else
                         mnuText.Text = "生词本中还无内容！"
@@ -307,7 +307,9 @@ Partial Public Class Form1
         If e.Index >= 0 Then
 
             ' Only horizontal centring is set, so the text keeps to the top of its row.
-            e.Graphics.DrawString(text(e.Index), New Font("宋体", 9), New SolidBrush(fcolor(e.Index)), r)
+            Using itemFont As New Font("宋体", 9), itemBrush As New SolidBrush(fcolor(e.Index))
+                e.Graphics.DrawString(text(e.Index), itemFont, itemBrush, r, strfmt)
+            End Using
 
 
         End If

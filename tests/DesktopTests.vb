@@ -32,6 +32,47 @@ Public Class DesktopTests
         Ui(Sub() form.Close())
     End Sub
 
+    <Fact>
+    Public Sub PictureDownloadReplacesTheWordsPictureEvenWithoutALength()
+        Dim port As Integer
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start() : port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port : probe.Stop()
+        Dim server As New Net.HttpListener
+        server.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        server.Start()
+        ' One picture, sent in chunks, so the response has no length.
+        Dim serving As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                                                           Dim context As Net.HttpListenerContext = server.GetContext()
+                                                                           Using picture As New Bitmap(30, 20), data As New MemoryStream
+                                                                               picture.Save(data, Imaging.ImageFormat.Jpeg)
+                                                                               context.Response.SendChunked = True
+                                                                               context.Response.OutputStream.Write(data.ToArray(), 0, CInt(data.Length))
+                                                                           End Using
+                                                                           context.Response.Close()
+                                                                       End Sub)
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = Nothing
+        Try
+            ' report has a picture already: the download replaces it.
+            Sub_Main.strCm = "report"
+            Sub_Main.BackImgUrl = "http://127.0.0.1:" & port & "/report.jpg"
+            Sub_Main.SeekRun = True
+            Dim download As New Threading.Thread(AddressOf Main.GetImgForUrl)
+            download.Start()
+            Assert.True(download.Join(30000), "the download did not end")
+            Assert.True(serving.Wait(30000))
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+            server.Close()
+        End Try
+        Using saved As New Bitmap(Path.Combine(WorkDir, "image", "report.jpg"))
+            Assert.Equal(New Size(30, 20), saved.Size)
+        End Using
+        ' 重取背景图 searches for the selected row's word, and there is none.
+        Ui(Sub() Main.ListBox1.Items.Clear())
+        Raise(Main, "mnuCqbjt_Click")
+    End Sub
+
     Private Function Wallpaper() As String
         Using desktop As RegistryKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop")
             Return CStr(desktop.GetValue("Wallpaper"))

@@ -73,6 +73,11 @@ Public Class JobTests
         File.WriteAllLines(book, File.ReadAllLines(book).Take(5))
         SelectNode("查询\熟词本")
         Assert.Equal("熟词本中还无内容！", Ui(Function() Main.mnuText.Text))
+        ' A line without a space is a word without a meaning.
+        File.WriteAllLines(book, File.ReadAllLines(book).Concat({"apple  fruit", "hello"}))
+        SelectNode("查询\生词本")
+        SelectNode("查询\熟词本")
+        Assert.Equal({"apple", "hello"}, {Sub_Main.arrCk(5, 0), Sub_Main.arrCk(6, 0)})
         File.WriteAllBytes(book, kept)
     End Sub
 

@@ -26,6 +26,12 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub HiddenBeepButtonIgnoresMenuTextThatIsNoNumber()
+        Ui(Sub() Main.mnuText.Text = "")
+        Raise(Main, "Button1_Click")
+    End Sub
+
+    <Fact>
     Public Sub ProgressBarLeavesTheMenuItemsFreeAfterTheMenuLaysOutAgain()
         SelectNode("识记\任意单词")
         Assert.True(Ui(Function() Main.ProgressBar1.Left >= Main.mnuXyg.Bounds.Right))
