@@ -96,9 +96,8 @@ Partial Public Class Form1
                             strZy = arrZhcy(Sx1)
                             SxInt = InStr(strZy, strRk, CompareMethod.Binary) '目前只能是单一的
                             If SxInt > 0 And InStr(strZy, "(") = 0 Then '整句含有关键词的才辨析，不含括号的，以免抓字母
-                                ' pcky is the wrapped form " word," at this point, so an entry is
-                                ' left out only when it contains the word in that form.
-                                If InStr(arrZhcm(Sx1), pcky) = 0 Then        '不含pcky< 不含本词的
+                                ' The word itself, and any word containing it, is left out.
+                                If InStr(arrZhcm(Sx1), strCm) = 0 Then        '不含pcky< 不含本词的
                                     ' A Collection allows duplicates, so an entry matched by two
                                     ' terms of the meaning is listed twice.
                                     jcFc.Add(arrZhcm(Sx1) & "   " & arrZhcy(Sx1))
@@ -403,6 +402,7 @@ Partial Public Class Form1
         PlaySx(My.Resources.tick)
         Dim frmInput As New Input()
         frmInput.ShowDialog()
+        frmInput.Dispose()
         xzjg = 0
     End Sub
 
@@ -493,6 +493,7 @@ Partial Public Class Form1
         Dim xx, xzsl As Integer : Dim sfcg As Boolean
         ' One brush for each of the four options, all reset to green at the start of each test.
         For xx = 0 To 3
+            If Me.arrBrush(xx) IsNot Nothing Then Me.arrBrush(xx).Dispose()
             Me.arrBrush(xx) = New SolidBrush(Color.Green)
         Next
         PictureBox1.Refresh()

@@ -128,6 +128,7 @@ Partial Public Class Form1
         ' next repaint.
         gh = PictureBox1.CreateGraphics()
         gh.DrawImage(pictureTextImg, 0, 0, W, H)
+        gh.Dispose()
     End Sub
 
     Private Sub 退出ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem.Click
@@ -154,15 +155,16 @@ Partial Public Class Form1
         Try
             Dim DirImg As String = DirPath & "image\" & strCm & ".jpg"
             If System.IO.File.Exists(DirImg) Then
-                Dim bmp As Bitmap = GetImgForArray(DirImg)
-                ' The chosen picture is written as BMP over the file the current wallpaper
-                ' points to, then applied from that path.
-                bmp.Save(DesktopName, Imaging.ImageFormat.Bmp)
-                ' An update flag of 3 both writes the setting to the user profile and
-                ' broadcasts the change.
-                SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, DesktopName, 3)
-                bmp.Dispose()
-                bmp = Nothing
+                Using bmp As Bitmap = GetImgForArray(DirImg)
+                    ' The chosen picture is written as BMP beside the current wallpaper, named as
+                    ' 桌面单词板 names its pictures (*_new.bmp), so the user's own file is kept;
+                    ' then it is applied from that path.
+                    If InStr(DesktopName, "_new") = 0 Then DesktopName = Mid(DesktopName, 1, Len(DesktopName) - 4) & "_new.bmp"
+                    bmp.Save(DesktopName, Imaging.ImageFormat.Bmp)
+                    ' An update flag of 3 both writes the setting to the user profile and
+                    ' broadcasts the change.
+                    SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, DesktopName, 3)
+                End Using
             Else
                 success = False
             End If
@@ -198,14 +200,18 @@ Partial Public Class Form1
             s2 = Replace(Wallpaper, "_new", "", Start)
             If Not System.IO.File.Exists(s2) Then s2 = Replace(s2, ".bmp", ".jpg")
             Try
-                gpc.DrawImage(New Bitmap(s2), 0, 0, SW0, SH0)
+                Using wallImg As New Bitmap(s2)
+                    gpc.DrawImage(wallImg, 0, 0, SW0, SH0)
+                End Using
                 Wallpaper = s2
             Catch ex As Exception
                 MsgBox("出现错误！", MsgBoxStyle.Information, "提示")
                 Return
             End Try
         Else
-            gpc.DrawImage(New Bitmap(Wallpaper), 0, 0, SW0, SH0)
+            Using wallImg As New Bitmap(Wallpaper)
+                gpc.DrawImage(wallImg, 0, 0, SW0, SH0)
+            End Using
         End If
         Dim zmdcstr As String = Nothing
         Dim arrStr() As String = Nothing
@@ -213,17 +219,17 @@ Partial Public Class Form1
         If System.IO.File.Exists(sysFile) Then
             Dim Readbol As Boolean = ReadFileToArray(sysFile, arrStr)
 
-            If arrStr Is Nothing = False And arrStr.Length > 5 Then '取出的文件第六行起才是实质内容
+            If arrStr Is Nothing = False AndAlso arrStr.Length > 5 Then '取出的文件第六行起才是实质内容
                 Dim scjh As New Microsoft.VisualBasic.Collection
                 Dim sum As Integer, Idx1 As Integer
                 sum = arrStr.Length
                 RecNo = 0
                 Randomize()
-                For i = 0 To sum - 1
-' Draws random indexes until an unused one turns up; scjh is keyed by the index text, so no line
-' is picked twice. Each pass adds one new line, so the loop ends after at most sum lines or 20
-' words.
-SCLOOP:                 Idx1 = Int(Rnd() * (sum))
+                For i = 5 To sum - 1
+' Draws random indexes below the five header lines until an unused one turns up; scjh is keyed
+' by the index text, so no line is picked twice. Each pass adds one new line, so the loop ends
+' after all the words or 20 of them.
+SCLOOP:                 Idx1 = 5 + Int(Rnd() * (sum - 5))
                     If scjh.Contains(Idx1.ToString) = False Then
                         scjh.Add(i, Idx1.ToString)
                         zmdcstr = zmdcstr & arrStr(Idx1) & vbCrLf
@@ -253,6 +259,10 @@ SCLOOP:                 Idx1 = Int(Rnd() * (sum))
             newPath = Mid(Wallpaper, 1, Len(Wallpaper) - 4) & "_new.bmp"
             bmp.Save(newPath, Imaging.ImageFormat.Bmp)
         Catch ex As Exception
+            ' Without a saved picture the wallpaper is left as it is.
+            gpc.Dispose()
+            mnuText.Text = "设置桌面背景失败！" : PlaySx(My.Resources.扑的一声)
+            Exit Sub
         End Try
         gpc.Dispose()
         bmp = Nothing

@@ -99,7 +99,8 @@ Public Class DesktopTests
         Ui(Sub() Main.WindowState = FormWindowState.Normal)
         Dim lines() As String = Nothing
         ModFunction.ReadFileToArray(Path.Combine(WorkDir, "data", "xcb.txt"), lines)
-        Dim height As Integer = 30 * Math.Min(20, lines.Length)
+        ' The five header lines are no words.
+        Dim height As Integer = 30 * Math.Min(20, lines.Length - 5)
         Using drawn As New Bitmap(board)
             ' The blue panel at the right edge holds one line of the book for every 30 pixels.
             Dim panel As Color = drawn.GetPixel(Sub_Main.SW0 - 20, height - 20)
@@ -107,6 +108,12 @@ Public Class DesktopTests
             Dim below As Color = drawn.GetPixel(Sub_Main.SW0 - 20, height + 20)
             Assert.Equal(below.R, below.B)
         End Using
+        ' With no wallpaper there is no place for the board, and the desktop is left as it is.
+        SetWallpaper("")
+        Ui(Sub() Main.mnuText.Text = "")
+        Raise(Main, "mnuZmdc_Click")
+        Assert.Equal("", Wallpaper())
+        Assert.Equal("设置桌面背景失败！", Ui(Function() Main.mnuText.Text))
     End Sub
 
     <Fact>
@@ -116,9 +123,12 @@ Public Class DesktopTests
         SetWallpaper(paper)
         Sub_Main.strCm = "apple"
         Raise(Main, "mnuSetBz_Click")
-        Using wall As New Bitmap(paper)
+        ' The word's picture goes beside the user's wallpaper, which is kept.
+        Assert.Equal(Path.Combine(WorkDir, "paper_new.bmp"), Wallpaper())
+        Using wall As New Bitmap(Wallpaper())
             Assert.Equal(640, wall.Width)
         End Using
+        Assert.Equal({CByte(0)}, File.ReadAllBytes(paper))
         Assert.NotEqual("设置桌面背景失败！", Ui(Function() Main.mnuText.Text))
         Sub_Main.strCm = "nopicture"
         Raise(Main, "mnuSetBz_Click")
