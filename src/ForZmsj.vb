@@ -108,6 +108,8 @@ Public Class ForZmsj
             End If
 
             myGraphics.DrawImageUnscaled(bp, 0, 0)
+            bmpG.Dispose() : bp.Dispose() : myGraphics.Dispose()
+            myBrush.Dispose() : myBrush2.Dispose() : myBrush3.Dispose()
         ElseIf sjfs = "zmsjzz" Then
             Me.Close()
             Timer1.Enabled = False

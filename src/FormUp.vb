@@ -126,6 +126,7 @@ Partial Public Class FormUp
                 ' Success here means login and the directory change succeeded.
                 If bln = False Then
                     TextBox2.Text = "提交失败，以后重试！"
+                    Button1.Enabled = True
                 Else
                     TextBox2.Text = "提交成功,重启本软件即可！"
                     blnReg = True
@@ -142,13 +143,15 @@ Partial Public Class FormUp
                 End Try
 
                 ' This returns early. A failed login or an exception falls through to the deletion
-                ' below instead.
+                ' below instead, and the button is enabled again for a retry.
                 Exit Sub
             End If
+            TextBox2.Text = "提交失败，以后重试！"
         Catch ex As Exception
 
             TextBox2.Text = ("本次注册失败，以后重试！")
         End Try
+        Button1.Enabled = True
 
         Try
             File.Delete(strFN)

@@ -263,7 +263,7 @@ Mark:
             ' Lines copied from the list box hold the word and its meaning separated by spaces. A
             ' bare word has its meaning looked up instead.
             If InStr(strabc, " ") > 0 Then  '为单词和英文
-                arrCk(i, 0) = Mid(strabc, 1, InStr(strabc, " "))
+                arrCk(i, 0) = Mid(strabc, 1, InStr(strabc, " ") - 1)
                 arrCk(i, 1) = Trim(Mid(strabc, InStr(strabc, " ")))
             Else  '为单词
                 arrCk(i, 0) = strabc

@@ -156,14 +156,14 @@ Module ModSub
                     If fcIndex > 1 Then
                         bjCyType = Mid(Sub_Main.arrZhcy(j), fcIndex - 1, 1)
                         txtMemo = ModFunction.GetWordType(bjCyType)
-                        If txtMemo = "Hz" AndAlso (bjCyType <> "，" Or bjCyType <> "；") Then
+                        If txtMemo = "Hz" AndAlso (bjCyType <> "，" And bjCyType <> "；") Then
                             Continue For
                         End If
                     End If
                     If fcIndex + getYc.Length <= Sub_Main.arrZhcy(j).Length Then
                         bjCyType = Mid(Sub_Main.arrZhcy(j), fcIndex + getYc.Length, 1)
                         txtMemo = ModFunction.GetWordType(bjCyType)
-                        If txtMemo = "Hz" AndAlso (bjCyType <> "，" Or bjCyType <> "；") Then
+                        If txtMemo = "Hz" AndAlso (bjCyType <> "，" And bjCyType <> "；") Then
                             Continue For
                         End If
                     End If
@@ -241,6 +241,7 @@ Module ModSub
             xPos = Sub_Main.MeForm.PictureBox1.Width / 2 + 50 '动态改变图片描述
             Tyg.DrawString(xsdcStr, New Font("宋体", 10), Brushes.White, xPos, yPos)
         End If
+        Tyg.Dispose()
         Sub_Main.MeForm.PictureBox1.Image = Sub_Main.pictureTextImg
         Sub_Main.MeForm.PictureBox1.Refresh()
     End Sub
@@ -947,6 +948,9 @@ dcEnd:
         g = Nothing
         Compozbit.Dispose()
         Compozbit = Nothing
+        brush.Dispose()
+        brush3.Dispose()
+        Bmpdb.Dispose()
     End Function
     Friend Sub DownFile(ByVal URL As String, ByVal Filename As String)
         Dim myHttpWebRequest As HttpWebRequest = CType(WebRequest.Create(URL), HttpWebRequest)
@@ -959,19 +963,22 @@ dcEnd:
         Dim stream As Stream = New FileStream(Filename, FileMode.Create)
         Dim bt As Long = 0, i As Integer
         Dim by() As Byte = New Byte(1024) {}
-        i = receviceStream.Read(by, 0, by.Length)
-        While (i > 0)
-            stream.Write(by, 0, i)
-            i = receviceStream.Read(by, 0, CType(by.Length, Integer))
-        End While
-        stream.Close()
-        receviceStream.Close()
+        Try
+            i = receviceStream.Read(by, 0, by.Length)
+            While (i > 0)
+                stream.Write(by, 0, i)
+                i = receviceStream.Read(by, 0, CType(by.Length, Integer))
+            End While
+        Finally
+            stream.Close()
+            receviceStream.Close()
+        End Try
     End Sub
     Friend Sub FileDown(ByVal URL As String, ByVal saveFile As String)
         Dim myHttpWebRequest As HttpWebRequest = CType(WebRequest.Create(URL), HttpWebRequest)
+        myHttpWebRequest.Timeout = 60000
         Dim myHttpWebResponse As HttpWebResponse = CType(myHttpWebRequest.GetResponse(), HttpWebResponse)
         Dim responseStream As Stream = myHttpWebResponse.GetResponseStream()
-        myHttpWebRequest.Timeout = 60000
 
         Dim count As Integer, byteSize As Integer
         Dim by() As Byte = New Byte(2000000) {}
@@ -985,8 +992,10 @@ dcEnd:
             byteSize = byteSize + osize
 
             count = count - osize
+            ' A full buffer is doubled, so a longer file is read to its end.
+            If count = 0 Then ReDim Preserve by(2 * by.Length - 1) : count = by.Length - byteSize
         End While
-        Dim FileStream As New System.IO.FileStream(saveFile, IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+        Dim FileStream As New System.IO.FileStream(saveFile, IO.FileMode.Create, System.IO.FileAccess.Write)
         FileStream.Write(by, 0, byteSize)
         responseStream.Close()
         FileStream.Close()

@@ -116,17 +116,19 @@ Module Sub_Main
         ' when the link check passed.
         If netLink = True Then Dim thread01 As New Thread(AddressOf GetUpInfo) : thread01.Start()
         Dim files As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
-        ' GetFiles throws if the data folder is missing, and this call is outside any Try. Every
-        ' .mdb under it, subfolders included, is removed on each start.
-        files = My.Computer.FileSystem.GetFiles(DirPath & "data\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
-        For i = 0 To files.Count - 1
-            Try
-                ' A file that cannot be deleted, such as one in use, is skipped silently.
-                File.Delete(files(i))
-            Catch ex As Exception
+        ' Every .mdb under the data folder, subfolders included, is removed on each start. Without
+        ' the folder there is nothing to remove, and the missing settings end the start.
+        If Directory.Exists(DirPath & "data\") Then
+            files = My.Computer.FileSystem.GetFiles(DirPath & "data\", FileIO.SearchOption.SearchAllSubDirectories, "*.mdb")
+            For i = 0 To files.Count - 1
+                Try
+                    ' A file that cannot be deleted, such as one in use, is skipped silently.
+                    File.Delete(files(i))
+                Catch ex As Exception
 
-            End Try
-        Next
+                End Try
+            Next
+        End If
         fshb(0) = New SolidBrush(Color.Red)
         fshb(1) = New SolidBrush(Color.LightGreen)
         fshb(2) = New SolidBrush(Color.Aqua)

@@ -26,7 +26,8 @@ Public Class DesktopTests
         Assert.Equal("邮箱地址格式不对！", submit("user@example", 0))
         Assert.Equal("请选择用户所在地区！", submit("user@example.org", -1))
         Assert.Null(submit("user@example.org", 0))
-        Assert.NotEqual("提交成功,重启本软件即可！", Ui(Function() form.TextBox2.Text))
+        Assert.EndsWith("以后重试！", Ui(Function() form.TextBox2.Text))
+        Assert.True(Ui(Function() form.Button1.Enabled), "the user can try again")
         Assert.True(Ui(Function() Main.mnuReg.Enabled))
         Assert.False(File.Exists(Path.Combine(WorkDir, code & ".txt")))
         Ui(Sub() form.Close())
@@ -34,37 +35,20 @@ Public Class DesktopTests
 
     <Fact>
     Public Sub PictureDownloadReplacesTheWordsPictureEvenWithoutALength()
-        Dim port As Integer
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start() : port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port : probe.Stop()
-        Dim server As New Net.HttpListener
-        server.Prefixes.Add("http://127.0.0.1:" & port & "/")
-        server.Start()
+        Dim picture As New MemoryStream
+        Using small As New Bitmap(30, 20)
+            small.Save(picture, Imaging.ImageFormat.Jpeg)
+        End Using
         ' One picture, sent in chunks, so the response has no length.
-        Dim serving As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
-                                                                           Dim context As Net.HttpListenerContext = server.GetContext()
-                                                                           Using picture As New Bitmap(30, 20), data As New MemoryStream
-                                                                               picture.Save(data, Imaging.ImageFormat.Jpeg)
-                                                                               context.Response.SendChunked = True
-                                                                               context.Response.OutputStream.Write(data.ToArray(), 0, CInt(data.Length))
-                                                                           End Using
-                                                                           context.Response.Close()
-                                                                       End Sub)
-        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-        Net.WebRequest.DefaultWebProxy = Nothing
-        Try
-            ' report has a picture already: the download replaces it.
-            Sub_Main.strCm = "report"
-            Sub_Main.BackImgUrl = "http://127.0.0.1:" & port & "/report.jpg"
-            Sub_Main.SeekRun = True
-            Dim download As New Threading.Thread(AddressOf Main.GetImgForUrl)
-            download.Start()
-            Assert.True(download.Join(30000), "the download did not end")
-            Assert.True(serving.Wait(30000))
-        Finally
-            Net.WebRequest.DefaultWebProxy = proxy
-            server.Close()
-        End Try
+        Serve(picture.ToArray(), True, Sub(url)
+                                           ' report has a picture already: the download replaces it.
+                                           Sub_Main.strCm = "report"
+                                           Sub_Main.BackImgUrl = url & "report.jpg"
+                                           Sub_Main.SeekRun = True
+                                           Dim download As New Threading.Thread(AddressOf Main.GetImgForUrl)
+                                           download.Start()
+                                           Assert.True(download.Join(30000), "the download did not end")
+                                       End Sub)
         Using saved As New Bitmap(Path.Combine(WorkDir, "image", "report.jpg"))
             Assert.Equal(New Size(30, 20), saved.Size)
         End Using

@@ -107,6 +107,35 @@ Public Module Harness
         Raise(Sub_Main.MeForm, "mnuText_KeyUp", New KeyEventArgs(Keys.Enter))
     End Sub
 
+    ''' <summary>
+    ''' Answers one request on a local port with the body, in chunks (no length) when asked, while
+    ''' the action runs with the address; web requests go there without the closed proxy.
+    ''' </summary>
+    Public Sub Serve(ByVal body As Byte(), ByVal chunked As Boolean, ByVal action As Action(Of String))
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim url As String = "http://127.0.0.1:" & CType(probe.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        probe.Stop()
+        Dim server As New Net.HttpListener
+        server.Prefixes.Add(url)
+        server.Start()
+        Dim serving As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                                                           Dim context As Net.HttpListenerContext = server.GetContext()
+                                                                           context.Response.SendChunked = chunked
+                                                                           context.Response.OutputStream.Write(body, 0, body.Length)
+                                                                           context.Response.Close()
+                                                                       End Sub)
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = Nothing
+        Try
+            action(url)
+            Assert.True(serving.Wait(30000), "the request was not answered")
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+            server.Close()
+        End Try
+    End Sub
+
     Public Function ListItems() As List(Of String)
         Return Ui(Function() Sub_Main.MeForm.ListBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)).ToList())
     End Function

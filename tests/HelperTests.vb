@@ -29,6 +29,16 @@ Public Class HelperTests
     End Sub
 
     <Fact>
+    Public Sub FileDownSavesTheWholeResponseOverALongerFile()
+        Dim target As String = Path.GetTempFileName()
+        File.WriteAllBytes(target, Enumerable.Repeat(CByte(255), 3000000).ToArray())
+        Dim body As Byte() = Enumerable.Repeat(CByte(1), 2500000).ToArray()
+        Serve(body, False, Sub(url) ModSub.FileDown(url, target))
+        Assert.Equal(body, File.ReadAllBytes(target))
+        File.Delete(target)
+    End Sub
+
+    <Fact>
     Public Sub FailedEncryptionAndCompressionReleaseTheirFiles()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "dcyy-helpers-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)

@@ -88,7 +88,7 @@ Public Class ListTests
         ' The book as it was, so the note book test can add any word to it.
         File.WriteAllBytes(Path.Combine(WorkDir, "data", "scb.txt"), kept)
         For Each w As String In words
-            Assert.Contains(w & "   " & Sub_Main.arrZhcy(Array.IndexOf(Sub_Main.arrZhcm, w)), book)
+            Assert.Contains(w & "  " & Sub_Main.arrZhcy(Array.IndexOf(Sub_Main.arrZhcm, w)), book)
         Next
     End Sub
 

@@ -50,11 +50,14 @@ Public Class SettingsTests
     Public Sub MissingConfigFileEndsTheStartWithAMessage()
         Dim dir As String = Path.Combine(WorkDir, "noconfig")
         My.Computer.FileSystem.CopyDirectory(Path.Combine(WorkDir, "data"), Path.Combine(dir, "data"), True)
-        File.Delete(Path.Combine(dir, "data", "config.xml"))
-        Using program As New ProgramRun(dir)
-            program.Answer("友情提示", "Return")
-            program.Answer("提示", "Return")
-            Assert.True(program.Exited(30), "the program is still running")
-        End Using
+        ' The settings file is missing, then the whole data folder: the start ends the same way.
+        For Each remove As Action In {Sub() File.Delete(Path.Combine(dir, "data", "config.xml")), Sub() Directory.Delete(Path.Combine(dir, "data"), True)}
+            remove()
+            Using program As New ProgramRun(dir)
+                program.Answer("友情提示", "Return")
+                program.Answer("提示", "Return")
+                Assert.True(program.Exited(30), "the program is still running")
+            End Using
+        Next
     End Sub
 End Class
