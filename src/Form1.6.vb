@@ -71,6 +71,8 @@ Partial Public Class Form1
         Me.Refresh()
         ListBox1.Items.Clear()
         ListBox1.Enabled = True
+        ' With the list gone the drills have no words until the next 定词.
+        mnuCs.Enabled = False : mnuDz.Enabled = False : mnuKj.Enabled = False : mnuTj.Enabled = False : mnuKs.Enabled = False : mnuCc.Enabled = False : mnuKz.Enabled = False : mnuXyg.Enabled = False
         PlaySx(My.Resources.tick)
     End Sub
 

@@ -90,6 +90,10 @@ Public Class ListTests
         For Each w As String In words
             Assert.Contains(w & "  " & Sub_Main.arrZhcy(Array.IndexOf(Sub_Main.arrZhcm, w)), book)
         Next
+
+        ' 中止 empties the list, so no drill can start on it.
+        Raise(Main, "mnuZz_Click")
+        Assert.False(Ui(Function() Main.mnuCs.Enabled OrElse Main.mnuDz.Enabled OrElse Main.mnuKj.Enabled OrElse Main.mnuTj.Enabled OrElse Main.mnuKs.Enabled OrElse Main.mnuXyg.Enabled))
     End Sub
 
     Private Sub ClickOption(ByVal choice As Integer)
