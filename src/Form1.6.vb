@@ -81,6 +81,7 @@ Partial Public Class Form1
         If sjfs = "ks" Then
             ' Answer boxes go back to green for the next question.
             For k = 0 To 3 Step 1
+                If arrBrush(k) IsNot Nothing Then arrBrush(k).Dispose()
                 arrBrush(k) = New SolidBrush(Color.Green)
             Next
             ' The question advances only after an answer was chosen; otherwise the click just

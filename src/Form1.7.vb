@@ -18,6 +18,7 @@ Partial Public Class Form1
                 ' All four option brushes go back to black before only the chosen option is
                 ' marked green.
                 For i = 0 To 3
+                    If arrBrush(i) IsNot Nothing Then arrBrush(i).Dispose()
                     arrBrush(i) = New SolidBrush(Color.Black)
                 Next
                 If sjdc = sjdc1 Then
@@ -29,6 +30,7 @@ Partial Public Class Form1
                     If System.IO.File.Exists(DirImg) Then backImg = GetImgForArray(DirImg)
                     ' Falls back to the built-in background when no picture has been loaded.
                     If backImg Is Nothing Then backImg = My.Resources.dcyyBj
+                    arrBrush(selectXx).Dispose()
                     arrBrush(selectXx) = New SolidBrush(Color.Green)
                     Dim xxs As Integer = ListBox1.Items.Count
                 Else
