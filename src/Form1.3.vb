@@ -312,7 +312,6 @@ Partial Public Class Form1
         ' The cached file name combines the word and tpjs, so each chosen thumbnail is fetched at
         ' most once. If the file exists, nothing is downloaded or copied.
         Dim sss As String = DirPath + "image\tempImg\" + strCm + "_" + tpjs.ToString + ".jpg"
-        Dim img11 As Bitmap
         Dim ks As System.IO.FileInfo
         Dim srcImg, DestImg As String
         Dim myhttpw As HttpWebRequest
@@ -394,21 +393,12 @@ Partial Public Class Form1
             '######### 复制图片到图片目录
             DestImg = DirPath + "image\" + Trim(strCm) + ".jpg"
             Try
-                If System.IO.File.Exists(DestImg) Then
-                    ' The new download replaces the word's existing picture.
-                    System.IO.File.Delete(DestImg)
-                    If System.IO.File.Exists(srcImg) Then
-                        System.IO.File.Copy(srcImg, DestImg)
-                    Else
-                        System.IO.File.Copy(sss, DestImg)
-                    End If
-
+                ' The new download replaces the word's existing picture.
+                If System.IO.File.Exists(DestImg) Then System.IO.File.Delete(DestImg)
+                If System.IO.File.Exists(srcImg) Then
+                    System.IO.File.Copy(srcImg, DestImg)
                 Else
-                    If System.IO.File.Exists(srcImg) Then
-                        System.IO.File.Copy(srcImg, DestImg)
-                    Else
-                        System.IO.File.Copy(sss, DestImg)
-                    End If
+                    System.IO.File.Copy(sss, DestImg)
                 End If
 
             Catch ex As Exception
@@ -436,7 +426,6 @@ Partial Public Class Form1
             ' imgDownloadOk only marks that the attempt ended. It is also set after a failed
             ' download or a cache hit.
             imgDownloadOk = True
-            img11 = Nothing
 
 
         End If

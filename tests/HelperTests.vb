@@ -1,6 +1,6 @@
 Imports System.Drawing
 
-''' <summary>The shared helpers of ModFunction that the jobs rest on.</summary>
+''' <summary>The shared helpers of ModFunction and ModSub that the jobs rest on.</summary>
 Public Class HelperTests
 
     <Fact>
