@@ -32,7 +32,6 @@ Partial Public Class Form1
                     If backImg Is Nothing Then backImg = My.Resources.dcyyBj
                     arrBrush(selectXx).Dispose()
                     arrBrush(selectXx) = New SolidBrush(Color.Green)
-                    Dim xxs As Integer = ListBox1.Items.Count
                 Else
                     sfxd = False
                     PlaySx(My.Resources.扑的一声)
@@ -86,8 +85,7 @@ Partial Public Class Form1
         ElseIf sjfs = "yyjz" AndAlso (PictureBox1.Cursor = Cursors.Hand) Then
             Dim selIdx As Integer
             selIdx = ListBox1.SelectedIndex
-            Dim bolyysc As Boolean
-            bolyysc = zwyysc() : If bolyysc = False Then Exit Sub
+            If zwyysc() = False Then Exit Sub
             ' Entries come in pairs: an even index is the first of a pair and an odd index the
             ' second. Selecting index 3 reads items 2 and 3. Voice 1 reads the first item and
             ' voice 0 the second, so at least two voices must be installed.
@@ -163,9 +161,9 @@ Partial Public Class Form1
                     ' then it is applied from that path.
                     If InStr(DesktopName, "_new") = 0 Then DesktopName = Mid(DesktopName, 1, Len(DesktopName) - 4) & "_new.bmp"
                     bmp.Save(DesktopName, Imaging.ImageFormat.Bmp)
-                    ' An update flag of 3 both writes the setting to the user profile and
+                    ' The two update flags both write the setting to the user profile and
                     ' broadcasts the change.
-                    SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, DesktopName, 3)
+                    SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, DesktopName, SPIF_UPDATEINIFILE Or SPIF_SENDWININICHANGE)
                 End Using
             Else
                 success = False
@@ -197,9 +195,8 @@ Partial Public Class Form1
         If (Wallpaper = "nothing") Or (Not System.IO.File.Exists(Wallpaper)) Then
             gpc.DrawImage(My.Resources.dcyyBj, 0, 0, SW0, SH0)
         ElseIf InStr(Wallpaper, "_new") > 0 Then
-            Dim s1 As String, s2 As String
-            Dim Start As Short = 1
-            s2 = Replace(Wallpaper, "_new", "", Start)
+            Dim s2 As String
+            s2 = Replace(Wallpaper, "_new", "", 1)
             If Not System.IO.File.Exists(s2) Then s2 = Replace(s2, ".bmp", ".jpg")
             Try
                 Using wallImg As New Bitmap(s2)
@@ -219,7 +216,7 @@ Partial Public Class Form1
         Dim arrStr() As String = Nothing
         Dim sysFile As String = DirPath & "data\xcb.txt"        '默认文件
         If System.IO.File.Exists(sysFile) Then
-            Dim Readbol As Boolean = ReadFileToArray(sysFile, arrStr)
+            ReadFileToArray(sysFile, arrStr)
 
             If arrStr Is Nothing = False AndAlso arrStr.Length > 5 Then '取出的文件第六行起才是实质内容
                 Dim scjh As New Microsoft.VisualBasic.Collection
@@ -268,7 +265,7 @@ SCLOOP:                 Idx1 = 5 + Int(Rnd() * (sum - 5))
         End Try
         gpc.Dispose()
         bmp = Nothing
-        SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, newPath, 3)
+        SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, newPath, SPIF_UPDATEINIFILE Or SPIF_SENDWININICHANGE)
         ' The window is minimised so the new desktop is visible.
         Me.WindowState = FormWindowState.Minimized
     End Sub
@@ -318,13 +315,13 @@ SCLOOP:                 Idx1 = 5 + Int(Rnd() * (sum - 5))
         '将该项加入熟词
         If ListBox1.SelectedIndex = -1 Then Exit Sub '无选中的词
         If ListBox1.Enabled = False Then Exit Sub    '听写时的禁用状态
-        Dim sstr As String, hzPos As Integer, sysFile As String, arrStr() As String, Readbol As Boolean
+        Dim sstr As String, hzPos As Integer, sysFile As String, arrStr() As String
         Dim xsjb As String
         xsjb = ListBox1.Items.Item(ListBox1.SelectedIndex)
         If xsjb = Nothing Then Exit Sub
         If InStr(xsjb, " ") = 0 Then Exit Sub   '该项的"单词 回车 汉语外"的格式有误
         arrStr = Nothing : sysFile = DirPath & "data\scb.txt"
-        Readbol = ReadFileToArray(sysFile, arrStr)
+        ReadFileToArray(sysFile, arrStr)
         For i = 0 To UBound(arrStr)
             sstr = arrStr(i)
             hzPos = InStr(sstr, " ")
@@ -352,13 +349,13 @@ SCLOOP:                 Idx1 = 5 + Int(Rnd() * (sum - 5))
         '将该项加入生词
         If ListBox1.SelectedIndex = -1 Then Exit Sub '无选中的词
         If ListBox1.Enabled = False Then Exit Sub    '听写时的禁用状态
-        Dim sstr As String, hzPos As Integer, sysFile As String, arrStr() As String, Readbol As Boolean
+        Dim sstr As String, hzPos As Integer, sysFile As String, arrStr() As String
         Dim xsjb As String
         xsjb = ListBox1.Items.Item(ListBox1.SelectedIndex)
         If xsjb = Nothing Then Exit Sub
         If InStr(xsjb, " ") = 0 Then Exit Sub   '该项的"单词 回车  汉语外"的格式有误
         arrStr = Nothing : sysFile = DirPath & "data\xcb.txt"
-        Readbol = ReadFileToArray(sysFile, arrStr)
+        ReadFileToArray(sysFile, arrStr)
         For i = 0 To UBound(arrStr)
             sstr = arrStr(i)
             hzPos = InStr(sstr, " ")

@@ -22,7 +22,7 @@ Partial Public Class Form1
 
     Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         '初始化标准词库到内存数据表
-        Dim tableName, arr As String
+        Dim tableName, sql As String
         ' Short holds at most 32,767, so a table with more rows makes the assignment from
         ' Rows.Count throw OverflowException.
         Dim rowsNumber As Short
@@ -32,9 +32,8 @@ Partial Public Class Form1
         ProgressBar1.Value = 10
         '读取前缀参考词库
         tableName = "yyqz"
-        arr = DirPath & "data\" & tableName & ".mdb"
-        arr = "select CM,CY from " & tableName
-        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        sql = "select CM,CY from " & tableName
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, sql)
         ProgressBar1.Value = 20
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then
@@ -54,9 +53,8 @@ Partial Public Class Form1
         End If
         '读取后缀参考词库
         tableName = "yyhz"
-        arr = DirPath & "data\" & tableName & ".mdb"
-        arr = "select CM,CY from " & tableName
-        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        sql = "select CM,CY from " & tableName
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, sql)
         ProgressBar1.Value = 40
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then
@@ -74,9 +72,8 @@ Partial Public Class Form1
         End If
         '#################读取常用词根词库
         tableName = "yycg"
-        arr = DirPath & "data\" & tableName & ".mdb"
-        arr = "select CM,CY from " & tableName
-        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        sql = "select CM,CY from " & tableName
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, sql)
         ProgressBar1.Value = 60
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then
@@ -94,9 +91,8 @@ Partial Public Class Form1
         End If
         '##############################读取词根词库
         tableName = "zhck"
-        arr = DirPath & "data\" & tableName & ".mdb"
-        arr = "select CM,CY from " & tableName
-        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, arr)
+        sql = "select CM,CY from " & tableName
+        IsOk = ModSub.DataSeek(DirPath & "data\" & tableName & ".mdb", tableName, sql)
         ProgressBar1.Value = 80
         rowsNumber = Sub_Main.MdbTable.Rows.Count
         If IsOk And rowsNumber > 0 Then
@@ -158,7 +154,6 @@ Partial Public Class Form1
 
     Public Sub web_click(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Dim activeTag = WebBrowser1.Document.ActiveElement.TagName
         ' Only clicks on links inside the results page pick a picture.
         If WebBrowser1.Document.ActiveElement.TagName = "A" Then
 
@@ -180,7 +175,7 @@ Partial Public Class Form1
 
                 ' ystUrl is read by position here, not by key. A Collection index starts at 1, so
                 ' the thumbnail with pn 0 is the first entry, and tpjs holds pn plus one.
-                BackImgUrl = CType(ystUrl(tpjs), String)
+                BackImgUrl = ystUrl(tpjs)
                 ' Entries are stored as "filesize,url", and everything after the first comma is
                 ' the image address.
                 BackImgUrl = Mid(BackImgUrl, InStr(BackImgUrl, ",") + 1)
@@ -285,7 +280,7 @@ Partial Public Class Form1
             If Not mnuCqbjt.Checked AndAlso BackImgUrl <> "no" Then
                 Dim ysm As String
                 For xx = 1 To ystUrl.Count
-                    ysm = CType(ystUrl(xx), String)
+                    ysm = ystUrl(xx)
                     xxStart = InStr(ysm, ",")
                     ' Every entry was built with a comma, so xxStart is at least 1 here.
                     ysurl = Mid(ysm, 1, xxStart - 1)
@@ -569,7 +564,7 @@ Partial Public Class Form1
         If TreeView1.SelectedNode Is Nothing Then Exit Sub
 
         Dim ndPath, ppNode, bc() As String
-        ndPath = TreeView1.SelectedNode.FullPath.ToString
+        ndPath = TreeView1.SelectedNode.FullPath
         bc = ndPath.Split("\"c)
         ' FullPath joins node texts with "\", so the first part is the root node text.
         ppNode = bc(0)

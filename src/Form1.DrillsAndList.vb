@@ -99,7 +99,7 @@ Partial Public Class Form1
                     Timer1.Enabled = False
                     mnuText.Text = "测试完成，可查看""扩展""菜单项！"
                 Else
-                    Dim OK As Boolean = GetSjs(sjtpjs, ck_count, 4, arrSjs)
+                    GetSjs(sjtpjs, ck_count, 4, arrSjs)
                 End If
             End If
             sfxd = False
@@ -229,8 +229,8 @@ Partial Public Class Form1
                 '下一个停顿计数时间
                 skipNext = False '下一个处理结束
                 tptljs = 0
-                psX0 = CSng(PictureBox1.Width / 2)
-                psY0 = CSng(PictureBox1.Height / 4)
+                psX0 = PictureBox1.Width / 2
+                psY0 = PictureBox1.Height / 4
                 psX = 0
                 psY2 = PictureBox1.Height
                 sjtpjs = sjtpjs + 1
@@ -307,7 +307,7 @@ qjk:            strCm = Trim(ListBox1.Items(sjtpjs - 1))
                     Exit Sub
                 End If
 Q0:             gp.DrawImage(My.Resources.dcyyBj, 0, 0, msWidth, mHeight) ' 每一轮切换时，重新设置背景，清空
-                psX0 = CSng((msWidth - sjdcImg.Item(sjtpjs).width) / 2)
+                psX0 = (msWidth - sjdcImg.Item(sjtpjs).width) / 2
                 rect0 = New Rectangle(psX0, 100, psX, 100)
                 rectHide = New Rectangle(0, 0, psX, sjdcImg.Item(sjtpjs).height)
 
@@ -518,7 +518,7 @@ A1:             gpg.DrawImage(myBitmapImg, 0, 0)
                 MyVoice.Rate = -10
         End Select
         ' ——————保存到XML文件中
-        Dim b As Boolean = ModifyXml(DirPath & "data\config.xml", "读音速度", "title", st)
+        ModifyXml(DirPath & "data\config.xml", "读音速度", "title", st)
 
     End Sub
 
@@ -537,7 +537,7 @@ A1:             gpg.DrawImage(myBitmapImg, 0, 0)
                 MyVoice.Volume = 100
         End Select
         ' ——————保存到XML文件中
-        Dim b As Boolean = ModifyXml(DirPath & "data\config.xml", "读音音量", "title", st)
+        ModifyXml(DirPath & "data\config.xml", "读音音量", "title", st)
     End Sub
 
     Private Sub mnuCobSjsb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCobSjsb.SelectedIndexChanged
@@ -548,7 +548,7 @@ A1:             gpg.DrawImage(myBitmapImg, 0, 0)
         SjSb = mnuCobSjsb.Text
 
         ' ---- 修改配置XML文件
-        Dim b As Boolean = ModifyXml(DirPath + "data\config.xml", "识记教材", "title", SjSb)
+        ModifyXml(DirPath + "data\config.xml", "识记教材", "title", SjSb)
     End Sub
     Private Sub TextBox1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.DoubleClick
         TextBox1.Text = ""
@@ -557,7 +557,7 @@ A1:             gpg.DrawImage(myBitmapImg, 0, 0)
 
     Private Sub TextBox1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp
         ' 汉字渲染到图片中，实现文字永远在图片上
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' ---- 回车键处理
             If sjfs = "dz" Then Exit Sub
             Dim strMyLine As String = Trim(TextBox1.Text)

@@ -412,7 +412,7 @@ Partial Public Class Form1
         Timer1.Enabled = False
         ListBox1.Enabled = False
         ChangeLamp(sender)
-        mnuText.Text = "若要跳过可单击" & Chr(34) & "下个" & Chr(34) & "按钮"
+        mnuText.Text = "若要跳过可单击" & ControlChars.Quote & "下个" & ControlChars.Quote & "按钮"
         ckLb = ckType.zhck
         sjfs = "cs"   '测试没有运算功能
         sjtpjs = 1 : tptljs = 0
@@ -444,8 +444,7 @@ Partial Public Class Form1
 
     Private Sub mnuTj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTj.Click
         ' When zwyysc returns False the mode does not start and the timer keeps its current state.
-        Dim netBack As Boolean = zwyysc()
-        If netBack = False Then Exit Sub
+        If zwyysc() = False Then Exit Sub
         Timer1.Enabled = False
         sjfs = "tj" : ChangeLamp(sender)
         sjtpjs = 1 : tptljs = 0
@@ -490,7 +489,7 @@ Partial Public Class Form1
         WebBrowser2.Width = 0
         backImg = My.Resources.dcyyBj
         ListBox1.Enabled = True
-        Dim xx, xzsl As Integer : Dim sfcg As Boolean
+        Dim xx, xzsl As Integer
         ' One brush for each of the four options, all reset to green at the start of each test.
         For xx = 0 To 3
             If Me.arrBrush(xx) IsNot Nothing Then Me.arrBrush(xx).Dispose()
@@ -500,7 +499,7 @@ Partial Public Class Form1
         '检查下一个单词存在的选项
         ListBox1.Enabled = False
         xzsl = ListBox1.Items.Count
-        sfcg = GetSjs(sjtpjs, xzsl, 4, arrSjs)
+        GetSjs(sjtpjs, xzsl, 4, arrSjs)
         Timer1.Enabled = True
         PlaySx(My.Resources.tick)
     End Sub

@@ -31,7 +31,7 @@ Partial Public Class Form1
                 Dim arrL As String() = Nothing
                 Dim sS As String = DirPath + "data\scb.txt"
                 If File.Exists(sS) Then
-                    Dim bb1 As Boolean = ModFunction.ReadFileToArray(sS, arrL)
+                    ModFunction.ReadFileToArray(sS, arrL)
                     ' A book with five lines or fewer counts as empty.
                     If arrL IsNot Nothing AndAlso arrL.Length > 5 Then
                         Me.ListBox1.Items.Clear()
@@ -60,7 +60,7 @@ Partial Public Class Form1
                 Dim arrL As String() = Nothing
                 Dim sS As String = DirPath + "data\xcb.txt"
                 If File.Exists(sS) Then
-                    Dim bb1 As Boolean = ModFunction.ReadFileToArray(sS, arrL)
+                    ModFunction.ReadFileToArray(sS, arrL)
                     If arrL IsNot Nothing AndAlso arrL.Length > 5 Then
                         Me.ListBox1.Items.Clear()
                         ReDim arrCk(arrL.Length - 1, 2)
@@ -89,7 +89,7 @@ Partial Public Class Form1
                 ' One row more than there are images, so the last row stays empty.
                 ReDim arrCk(file_array.Count, 2)
                 For m As Integer = 0 To file_array.Count - 1
-                    Dim fn As String = file_array.Item(m).ToString
+                    Dim fn As String = file_array.Item(m)
                     ' Drops the folder and extension, for example "...\image\apple.jpg" becomes
                     ' "apple".
                     fn = Path.GetFileName(fn)
@@ -190,7 +190,7 @@ Partial Public Class Form1
         If slen = 5 Then
             mnuText.Enabled = False
             Dim fel5 As String = Nothing
-            Dim den As String = TreeView1.SelectedNode.FullPath.ToString
+            Dim den As String = TreeView1.SelectedNode.FullPath
             ' The path splits into one segment per level, so for a level-5 node segments 3 and 4
             ' are its two nearest ancestors and db is its own text, giving FL1, FL2 and FL3 in
             ' that order.

@@ -236,7 +236,7 @@ Mark:
         Dim i, intSl, intRow As Integer
         s = TextBox1.Text
         ' Text is split on CR only; the LF left over from each CRLF is removed below.
-        arrCM1 = s.Split(Chr(13))
+        arrCM1 = s.Split(ControlChars.Cr)
         lstTemp = New ArrayList
         '--处理用户录入的单词
         For i = 0 To UBound(arrCM1, 1)

@@ -49,11 +49,10 @@ Module ModFunction
 
         Try
             originalImage = Image.FromFile(originalImagePath)
-            newWidth = width
             newHeight = height
             originalWidth = originalImage.Width
             originalHeight = originalImage.Height
-            newWidth = CInt(CDbl((originalImage.Width * height)) / CDbl(originalImage.Height))
+            newWidth = CInt(originalImage.Width * height / originalImage.Height)
             thumbBitmap = New Bitmap(newWidth, newHeight)
             g = Graphics.FromImage(thumbBitmap)
             g.InterpolationMode = InterpolationMode.High

@@ -957,17 +957,16 @@ dcEnd:
         myHttpWebRequest.Timeout = 5000  '   设置   连接超时时间 
         '   获得   HTTP   响应  
         Dim myHttpWebResponse As HttpWebResponse = CType(myHttpWebRequest.GetResponse(), HttpWebResponse)
-        Dim byResult As Long = myHttpWebResponse.ContentLength
         Dim receviceStream As Stream = myHttpWebResponse.GetResponseStream()
         '   创建本地文件写入流 
         Dim stream As Stream = New FileStream(Filename, FileMode.Create)
-        Dim bt As Long = 0, i As Integer
+        Dim i As Integer
         Dim by() As Byte = New Byte(1024) {}
         Try
             i = receviceStream.Read(by, 0, by.Length)
             While (i > 0)
                 stream.Write(by, 0, i)
-                i = receviceStream.Read(by, 0, CType(by.Length, Integer))
+                i = receviceStream.Read(by, 0, by.Length)
             End While
         Finally
             stream.Close()
