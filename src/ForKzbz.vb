@@ -3,18 +3,18 @@ Public Class ForKzbz
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim txt As String = Trim(TextBox1.Text)
         If txt.Length = 0 Then Exit Sub
-        Dim txtcode, sql, tableName As String
-        Dim blo As Boolean
+        Dim dataFile, sql, tableName As String
+        Dim found As Boolean
         Dim count As Integer
         tableName = "zhck"
-        txtcode = Sub_Main.DirPath & "data\" & tableName & ".mdb"
+        dataFile = Sub_Main.DirPath & "data\" & tableName & ".mdb"
         ' Single quotes are doubled so the keyword cannot end the SQL literal.
         sql = "select CM,CY from " & tableName & " where (instr(CY,'" & txt.Replace("'", "''") & "')>0)"
-        blo = ModSub.DataSeek(txtcode, tableName, sql)
+        found = ModSub.DataSeek(dataFile, tableName, sql)
         count = Sub_Main.MdbTable.Rows.Count()
         ' The list is cleared only when rows are found, so a failed search leaves the previous
         ' results showing.
-        If count > 0 And blo = True Then
+        If count > 0 And found = True Then
             Me.ListBox1.Items.Clear()
             Dim i As Integer
             For i = 0 To count - 1

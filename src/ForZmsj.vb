@@ -4,7 +4,6 @@
 ''' </summary>
 Public Class ForZmsj
     Dim psX As Int32
-    Dim psX0 As Int32
 
     Dim mouse_offset As Point
     Dim h0 As Integer

@@ -137,7 +137,7 @@ Partial Public Class Form1
 
     Private Sub mnuSetBz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetBz.Click
         '修改 HKEY_CURRENT_USER\Control Panel\Desktop 下Strings "Wallpaper"   对应值为桌面背景图片路径 .bmp
-        Dim DesktopName As String = Nothing
+        Dim wallpaperPath As String = Nothing
         Dim success As Boolean = True
         Try
             Dim regkey As RegistryKey
@@ -146,7 +146,7 @@ Partial Public Class Form1
             '获取访问CurrentUser下相应项的权限
             If Not regkey Is Nothing Then      '检察子项存在
                 ' "nothing" is returned when the Wallpaper value is absent.
-                DesktopName = regkey.GetValue("Wallpaper", "nothing") '获取壁纸背景图片的文件名
+                wallpaperPath = regkey.GetValue("Wallpaper", "nothing") '获取壁纸背景图片的文件名
             End If
             regkey.Close()
         Catch ex As Exception
@@ -159,11 +159,11 @@ Partial Public Class Form1
                     ' The chosen picture is written as BMP beside the current wallpaper, named as
                     ' 桌面单词板 names its pictures (*_new.bmp), so the user's own file is kept;
                     ' then it is applied from that path.
-                    If InStr(DesktopName, "_new") = 0 Then DesktopName = Mid(DesktopName, 1, Len(DesktopName) - 4) & "_new.bmp"
-                    bmp.Save(DesktopName, Imaging.ImageFormat.Bmp)
+                    If InStr(wallpaperPath, "_new") = 0 Then wallpaperPath = Mid(wallpaperPath, 1, Len(wallpaperPath) - 4) & "_new.bmp"
+                    bmp.Save(wallpaperPath, Imaging.ImageFormat.Bmp)
                     ' The two update flags both write the setting to the user profile and
                     ' broadcasts the change.
-                    SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, DesktopName, SPIF_UPDATEINIFILE Or SPIF_SENDWININICHANGE)
+                    SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, wallpaperPath, SPIF_UPDATEINIFILE Or SPIF_SENDWININICHANGE)
                 End Using
             Else
                 success = False
@@ -246,11 +246,11 @@ SCLOOP:                 Idx1 = 5 + Int(Rnd() * (sum - 5))
         End If
         ' The panel is 300 pixels wide at the right edge of the screen and 30 pixels per word,
         ' so 20 words give a panel 600 pixels high; with no words it has zero height.
-        Dim triRange As New Drawing.Rectangle(SW0 - 300, 0, 300, RecNo * 30)
+        Dim panelRect As New Drawing.Rectangle(SW0 - 300, 0, 300, RecNo * 30)
         ' An alpha of 80 out of 255 makes the blue panel see-through over the wallpaper.
-        gpc.FillRectangle(New Drawing.SolidBrush(Drawing.Color.FromArgb(80, Drawing.Color.Blue)), triRange)
-        triRange.Offset(5, 5)
-        gpc.DrawString(zmdcstr, New Font("宋体", 10), Drawing.Brushes.Black, triRange)
+        gpc.FillRectangle(New Drawing.SolidBrush(Drawing.Color.FromArgb(80, Drawing.Color.Blue)), panelRect)
+        panelRect.Offset(5, 5)
+        gpc.DrawString(zmdcstr, New Font("宋体", 10), Drawing.Brushes.Black, panelRect)
         Dim newPath As String = Nothing
         Try
             ' The last four characters are taken as the extension, so "a.jpg" becomes

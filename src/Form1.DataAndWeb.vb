@@ -128,7 +128,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' End stops the whole process at once, including any picture download thread.
     ''' </summary>
-    Friend Sub ImgBrows_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Friend Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         End
     End Sub
 
@@ -157,19 +157,19 @@ Partial Public Class Form1
         ' Only clicks on links inside the results page pick a picture.
         If WebBrowser1.Document.ActiveElement.TagName = "A" Then
 
-            Dim xx, xtx As String
+            Dim tagHtml, marker As String
 
-            xx = WebBrowser1.Document.ActiveElement.InnerHtml
+            tagHtml = WebBrowser1.Document.ActiveElement.InnerHtml
             '{"thumbURL":"http://j.dianping.com/photos/43/47/5/default/1.jpg"
 
-            xtx = "pn:'"
+            marker = "pn:'"
             Dim n As Integer
-            n = InStr(xx, xtx)
+            n = InStr(tagHtml, marker)
             If n > 0 Then
-                xx = Mid(xx, n + 4)
+                tagHtml = Mid(tagHtml, n + 4)
                 ' Val reads the digits after the four characters of "pn:'", so a tag containing
                 ' "pn:'5'" gives 5 and tpjs becomes 6.
-                tpjs = Val(xx) + 1
+                tpjs = Val(tagHtml) + 1
                 ProgressBar1.Visible = True
                 ProgressBar1.Value = 10
 
@@ -181,8 +181,8 @@ Partial Public Class Form1
                 BackImgUrl = Mid(BackImgUrl, InStr(BackImgUrl, ",") + 1)
 
                 SeekRun = True
-                Dim thread11 As New Thread(AddressOf GetImgForUrl)
-                thread11.Start()
+                Dim downloadThread As New Thread(AddressOf GetImgForUrl)
+                downloadThread.Start()
 
             End If
 
@@ -201,7 +201,7 @@ Partial Public Class Form1
         ' document is handled.
         If e.Url <> sender.Document.Url Then Exit Sub
 
-        Dim ysurl, BaiduUrl, pageUrl, NextPn As String
+        Dim fileSize, BaiduUrl, pageUrl, thumbUrl As String
         Dim strhtml As String
         Dim xxStart, xtx As Integer
         Dim an As Integer
@@ -239,7 +239,7 @@ Partial Public Class Form1
                 If xxStart > 0 AndAlso xtx > xxStart Then
                     ' The length runs from "http:" through the five characters of "0.jpg". With
                     ' "http:" at 3 and "0.jpg" at 20, the 22 characters cover positions 3 to 24.
-                    NextPn = Mid(pageUrl, xxStart, xtx - xxStart + 5)
+                    thumbUrl = Mid(pageUrl, xxStart, xtx - xxStart + 5)
                     ' Searches below start after the thumbnail address, so the next "http:" found
                     ' is the second address in the same record.
                     pageUrl = Mid(pageUrl, xtx + 5)
@@ -266,32 +266,32 @@ Partial Public Class Form1
                         ' The key text filesize":" is eleven characters long, and Val on the next
                         ' line keeps only the leading number.
                         pageUrl = Mid(pageUrl, xxStart + 11)
-                        ysurl = Val(pageUrl)
+                        fileSize = Val(pageUrl)
                         If Not ystUrl.Contains(pageNum) Then
                             ' Each entry is "filesize,url", keyed by the page number as text. A
                             ' page number already present is skipped, since adding a duplicate key
                             ' to a Collection throws.
-                            ystUrl.Add(ysurl + "," + BaiduUrl, pageNum.ToString)
+                            ystUrl.Add(fileSize + "," + BaiduUrl, pageNum.ToString)
                         End If
                     End If
                 End If
             Next
 
             If Not mnuCqbjt.Checked AndAlso BackImgUrl <> "no" Then
-                Dim ysm As String
+                Dim entry As String
                 For xx = 1 To ystUrl.Count
-                    ysm = ystUrl(xx)
-                    xxStart = InStr(ysm, ",")
+                    entry = ystUrl(xx)
+                    xxStart = InStr(entry, ",")
                     ' Every entry was built with a comma, so xxStart is at least 1 here.
-                    ysurl = Mid(ysm, 1, xxStart - 1)
+                    fileSize = Mid(entry, 1, xxStart - 1)
                     ' The first entry whose size value is below 300 becomes the automatic picture.
                     ' Entries keep page order, so the earliest such result wins.
-                    If Val(ysurl) < 300 Then
-                        BackImgUrl = Mid(ysm, xxStart + 1)
+                    If Val(fileSize) < 300 Then
+                        BackImgUrl = Mid(entry, xxStart + 1)
                         SeekRun = True
                         tpjs = 0
-                        Dim thread11 As New Thread(AddressOf GetImgForUrl)
-                        thread11.Start()
+                        Dim downloadThread As New Thread(AddressOf GetImgForUrl)
+                        downloadThread.Start()
                         Exit For
                     End If
                 Next
@@ -306,8 +306,8 @@ Partial Public Class Form1
 
         ' The cached file name combines the word and tpjs, so each chosen thumbnail is fetched at
         ' most once. If the file exists, nothing is downloaded or copied.
-        Dim sss As String = DirPath + "image\tempImg\" + strCm + "_" + tpjs.ToString + ".jpg"
-        Dim ks As System.IO.FileInfo
+        Dim tempImgFile As String = DirPath + "image\tempImg\" + strCm + "_" + tpjs.ToString + ".jpg"
+        Dim destInfo As System.IO.FileInfo
         Dim srcImg, DestImg As String
         Dim myhttpw As HttpWebRequest
         Dim myhttpr As HttpWebResponse
@@ -317,7 +317,7 @@ Partial Public Class Form1
         Dim intSaveLen As Integer, totalSaveLen As Long
 
         ' This runs on its own thread, so the form's controls are changed through Invoke.
-        If Not System.IO.File.Exists(sss) Then
+        If Not System.IO.File.Exists(tempImgFile) Then
             Me.Invoke(Sub() ProgressBar1.Visible = True)
             Me.Invoke(Sub() ProgressBar1.Value = 0)
             Try
@@ -331,7 +331,7 @@ Partial Public Class Form1
                 '###############################
                 myhttpStream = myhttpr.GetResponseStream
 
-                fs = New FileStream(sss, FileMode.Create)
+                fs = New FileStream(tempImgFile, FileMode.Create)
                 ' ReDim takes an upper bound, so the buffer holds 1025 bytes.
                 ReDim myReadBuffer(1024)
                 intSaveLen = myhttpStream.Read(myReadBuffer, 0, myReadBuffer.Length)
@@ -350,11 +350,11 @@ Partial Public Class Form1
                 myhttpStream.Close()
                 ' A download cut short by a new results page is dropped, so it is neither cached
                 ' nor copied as the word's picture.
-                If intSaveLen > 0 Then System.IO.File.Delete(sss) : imgDownloadOk = True
+                If intSaveLen > 0 Then System.IO.File.Delete(tempImgFile) : imgDownloadOk = True
                 '###############################
             Catch e As Exception
                 ' The part already written is dropped with the file and the response.
-                If fs IsNot Nothing Then fs.Close() : System.IO.File.Delete(sss)
+                If fs IsNot Nothing Then fs.Close() : System.IO.File.Delete(tempImgFile)
                 If myhttpr IsNot Nothing Then myhttpr.Close()
                 imgDownloadOk = True
                 Me.Invoke(Sub() mnuText.Text = "图片下载失败！")
@@ -368,7 +368,7 @@ Partial Public Class Form1
 
         DestImg = Nothing
 
-        If System.IO.File.Exists(sss) Then
+        If System.IO.File.Exists(tempImgFile) Then
             ' srcImg has no tpjs in its name, so every pick for a word shares one compressed copy.
             srcImg = DirPath + "image\tempImg\" + strCm + "_" + ".jpg"
 
@@ -376,10 +376,10 @@ Partial Public Class Form1
             ' A 51,300-byte image (about 50.1 KB) is compressed, and one of exactly 50 KB is not.
             If ImgLength / 1024 > 50 Then
                 ' If compression fails, the downloaded file is copied unchanged to srcImg.
-                If Not ImgCompression(sss, srcImg) Then
+                If Not ImgCompression(tempImgFile, srcImg) Then
                     Try
                         System.IO.File.Delete(srcImg)
-                        System.IO.File.Copy(sss, srcImg)
+                        System.IO.File.Copy(tempImgFile, srcImg)
                     Catch ex As Exception
                     End Try
                 End If
@@ -393,7 +393,7 @@ Partial Public Class Form1
                 If System.IO.File.Exists(srcImg) Then
                     System.IO.File.Copy(srcImg, DestImg)
                 Else
-                    System.IO.File.Copy(sss, DestImg)
+                    System.IO.File.Copy(tempImgFile, DestImg)
                 End If
 
             Catch ex As Exception
@@ -401,15 +401,15 @@ Partial Public Class Form1
 
             ' The copy above can fail silently inside its Try, so the size check is repeated.
             If System.IO.File.Exists(DestImg) Then
-                ks = New System.IO.FileInfo(DestImg)
+                destInfo = New System.IO.FileInfo(DestImg)
 
-                If ks.Length < 10 Then
+                If destInfo.Length < 10 Then
                     Try
                         System.IO.File.Delete(DestImg)
                         If System.IO.File.Exists(srcImg) Then
                             System.IO.File.Copy(srcImg, DestImg)
                         Else
-                            System.IO.File.Copy(sss, DestImg)
+                            System.IO.File.Copy(tempImgFile, DestImg)
                         End If
                     Catch ex As Exception
                     End Try
@@ -433,7 +433,7 @@ Partial Public Class Form1
         Dim strhtml, BaiduUrl, pageUrl As String
         Dim pageNum, xxStart, xtx As Integer
         Dim sArray() As String
-        Dim ysurl As String
+        Dim fileSize As String
 
         strhtml = WebBrowser3.Document.Body.InnerHtml
 
@@ -473,15 +473,15 @@ Partial Public Class Form1
 
                     xxStart = InStr(pageUrl, "filesize"":""")
                     pageUrl = Mid(pageUrl, xxStart + 11)
-                    ysurl = Val(pageUrl)
+                    fileSize = Val(pageUrl)
 
                     ' Only a candidate whose size value is below 300 starts a download, and the
                     ' loop stops at the first one.
-                    If Val(ysurl) < 300 Then
+                    If Val(fileSize) < 300 Then
                         SeekRun = True
                         tpjs = 0
-                        Dim thread11 As New Thread(AddressOf GetImgForUrl)
-                        thread11.Start()
+                        Dim downloadThread As New Thread(AddressOf GetImgForUrl)
+                        downloadThread.Start()
                         Exit For
                     End If
 

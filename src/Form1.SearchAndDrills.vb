@@ -14,14 +14,14 @@ Partial Public Class Form1
         If e.KeyCode <> Keys.Enter Then Exit Sub
         Dim strRk As String
         Dim xSx, cSx, Sx1, SxInt As Integer
-        Dim sfcz, sfcm As Boolean
-        Dim strVel, strArr As String
-        Dim LbSx As Integer
-        Dim arr1() As String
+        Dim found, sfcm As Boolean
+        Dim dataFile, sqlStr As String
+        Dim rowCount As Integer
+        Dim similarWords() As String
         ' A tree node must be selected; with none, SelectedNode is Nothing and reading Text
         ' throws.
         Dim pcLb As String = TreeView1.SelectedNode.Text      '过滤类别
-        Dim pcky, strCk, strCy As String
+        Dim pcky, tableName, strCy As String
         pcky = Trim(mnuText.Text)
         oldStr = pcky
         If pcky.Length = 0 Then Exit Sub
@@ -47,38 +47,38 @@ Partial Public Class Form1
             If strCz = "" Then strCz = strCm & "+" & strCy
             '第三步进行相似单词搜索
             ProgressBar1.Value = 30
-            strCk = "zhck"
-            strVel = DirPath + "data\" + strCk + ".mdb"
+            tableName = "zhck"
+            dataFile = DirPath + "data\" + tableName + ".mdb"
             ' Finds words containing the key that are at most four characters longer, e.g. "port"
             ' matches entries of up to 8 characters. Single quotes are doubled for the Access
             ' string literal.
-            strArr = "select CM,CY from " + strCk + " where (len(CM)<= " & Len(pcky) + 4 & " and instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
-            GetSeekData(strVel, strCk, strArr)
+            sqlStr = "select CM,CY from " + tableName + " where (len(CM)<= " & Len(pcky) + 4 & " and instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
+            GetSeekData(dataFile, tableName, sqlStr)
             ProgressBar1.Value = 40
-            SeekXsdc(pcky, arr1)    '相似单词搜索
-            If Not (arr1 Is Nothing) Then
-                xSx = arr1.Length
+            SeekXsdc(pcky, similarWords)    '相似单词搜索
+            If Not (similarWords Is Nothing) Then
+                xSx = similarWords.Length
                 ListBox1.Items.Add("       ")
                 ListBox1.Items.Add("-----相似单词-------")
                 ListBox1.Items.Add("       ")
                 For cSx = 0 To xSx - 1
-                    ListBox1.Items.Add(arr1(cSx))
+                    ListBox1.Items.Add(similarWords(cSx))
                 Next
             End If
             '第四步进行近义词辨析，反义词辨析的全面查询
             ProgressBar1.Value = 50
             Dim jyb, xgc As String
             jyb = Nothing : xgc = Nothing
-            strCk = "jycb"
-            strVel = DirPath + "data/" + strCk + ".mdb"
+            tableName = "jycb"
+            dataFile = DirPath + "data/" + tableName + ".mdb"
             ' The leading space and trailing comma limit matches to the word as a whole item in
             ' the CM list.
             pcky = " " & pcky & ","  '增加后缀√
-            strArr = "select CM,CY from " + strCk + " where (instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
-            sfcz = ModSub.DataSeek(strVel, strCk, strArr)
-            LbSx = MdbTable.Rows.Count
+            sqlStr = "select CM,CY from " + tableName + " where (instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
+            found = ModSub.DataSeek(dataFile, tableName, sqlStr)
+            rowCount = MdbTable.Rows.Count
             ' Only the first matching row is used for the synonym text.
-            If LbSx > 0 And sfcz = True Then
+            If rowCount > 0 And found = True Then
                 MdbRow = MdbTable.Rows(0)
                 jyb = "近义词辨析：" & MdbRow(0)
                 xgc = CStr(MdbRow(1))   '数据库直接获取的相关词
@@ -119,15 +119,15 @@ Partial Public Class Form1
             ProgressBar1.Value = 80
             Dim fch As String
             fch = Nothing
-            strCk = "fycb"
-            strVel = DirPath + "data/" + strCk + ".mdb"
+            tableName = "fycb"
+            dataFile = DirPath + "data/" + tableName + ".mdb"
             ' The antonym pairs are searched for " word ", as DrawKzt does.
             pcky = " " & strCm & " "
-            strArr = "select CM from " + strCk + " where (instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
-            sfcz = ModSub.DataSeek(strVel, strCk, strArr)
-            LbSx = MdbTable.Rows.Count
-            If LbSx > 0 And sfcz = True Then
-                For SxInt = 0 To LbSx - 1
+            sqlStr = "select CM from " + tableName + " where (instr(CM,'" & Replace(pcky, "'", "''") & "') > 0)"
+            found = ModSub.DataSeek(dataFile, tableName, sqlStr)
+            rowCount = MdbTable.Rows.Count
+            If rowCount > 0 And found = True Then
+                For SxInt = 0 To rowCount - 1
                     MdbRow = MdbTable.Rows(SxInt)
                     fch = fch & MdbRow(0) & vbNewLine
                 Next
@@ -149,44 +149,44 @@ Partial Public Class Form1
         sjcj = TreeView1.SelectedNode.Level
         ' The root node has no category. Since the level is above 0, the node always has a Parent.
         If (sjcj = 0) Then Exit Sub '单击根节点，返回
-        strCk = Nothing
+        tableName = Nothing
         Dim LbParent As String = TreeView1.SelectedNode.Parent.Text
         Dim strChper As String = Nothing
         Select Case LbParent
             Case "新概念英语"
                 strChper = LbParent & pcLb
-                strck = "zhck"
+                tableName = "zhck"
                 ckLb = ckType.zhck
 
             Case "职称英语"
                 strChper = LbParent & pcLb
-                strck = "zhck"
+                tableName = "zhck"
                 ckLb = ckType.zhck
 
             Case "综合单词"
                 ' Under this parent the child text alone is the category name.
                 strChper = pcLb
-                strck = "zhck"
+                tableName = "zhck"
                 ckLb = ckType.zhck
 
             Case "新概念英语词组"
                 strChper = LbParent & pcLb
-                strck = "zhcz"
+                tableName = "zhcz"
                 ckLb = ckType.zhcz
 
             Case "职称英语词组"
                 strChper = LbParent & pcLb
-                strck = "zhcz"
+                tableName = "zhcz"
                 ckLb = ckType.zhcz
 
             Case "词组"
                 strChper = pcLb
-                strck = "zhcz"
+                tableName = "zhcz"
                 ckLb = ckType.zhcz
 
             Case "查询"
                 strChper = pcLb
-                strck = "zhck"
+                tableName = "zhck"
                 ckLb = ckType.zhck
 
             ' Other parents pick the table by the child text alone; an unknown child ends the
@@ -194,32 +194,32 @@ Partial Public Class Form1
             Case Else
                 Select Case pcLb
                     Case "析分单词"
-                        strck = "dcfj"
+                        tableName = "dcfj"
                         ckLb = ckType.dcfj
                     Case "前缀"
-                        strck = "yyqz"
+                        tableName = "yyqz"
                         ckLb = ckType.yyqz
                     Case "后缀"
-                        strck = "yyhz"
+                        tableName = "yyhz"
                         ckLb = ckType.yyhz
                     Case "词根"
-                        strck = "yycg"
+                        tableName = "yycg"
                         ckLb = ckType.yycg
                     Case "英语短句"
-                        strck = "yydj"
+                        tableName = "yydj"
                         ckLb = ckType.yydj
                     Case Else
                         Exit Sub
                 End Select
         End Select
-        strVel = DirPath + "data\" + strck + ".mdb"
+        dataFile = DirPath + "data\" + tableName + ".mdb"
         '条件锁定,全字段的,cm,cy,cx,hc,lb,cz    
-        strArr = ""
+        sqlStr = ""
         ' Doubling single quotes keeps a word such as "o'clock" inside the SQL literal.
         Dim sqlKy As String = Replace(pcky, "'", "''")
         Select Case ckLb
             Case ckType.dcfj
-                strArr = "select CM,CX,CY,FJ,HC from " + strck + " where " & "(CM like '" & sqlKy & "%')"
+                sqlStr = "select CM,CX,CY,FJ,HC from " + tableName + " where " & "(CM like '" & sqlKy & "%')"
             Case ckType.zhck  '需要增加相似功能
                 '确定类别代码
                 Select Case strChper
@@ -251,31 +251,31 @@ Partial Public Class Form1
                 '按照意义,相似查询,组分查询
                 Select Case pcLb
                     Case "意义"
-                        strArr = "select CM,CY from " + strck + " where (instr(CY,'" & sqlKy & "')>0)"
+                        sqlStr = "select CM,CY from " + tableName + " where (instr(CY,'" & sqlKy & "')>0)"
                     Case "相似"
-                        Dim arr2() As String
-                        SeekXsdc(pcky, arr2)
-                        If Not (arr2 Is Nothing) Then
+                        Dim similarLines() As String
+                        SeekXsdc(pcky, similarLines)
+                        If Not (similarLines Is Nothing) Then
                             Dim xsdcSx As Integer
-                            Dim Strpcky As String
-                            xsdcSx = arr2.Length
+                            Dim similarLine As String
+                            xsdcSx = similarLines.Length
                             ReDim arrCk(xsdcSx - 1, 2)
                             For SxInt = 0 To xsdcSx - 1
-                                Strpcky = arr2(SxInt)
+                                similarLine = similarLines(SxInt)
                                 ' Each entry must contain a space: the word is taken before the
                                 ' first space and the meaning after it. With no space InStr gives
                                 ' 0 and Mid gets a length of -1, which raises an
                                 ' ArgumentException.
-                                arrCk(SxInt, 0) = Mid(Strpcky, 1, InStr(Strpcky, " ") - 1)
-                                arrCk(SxInt, 1) = Trim(Mid(Strpcky, InStr(Strpcky, " ") + 1))
-                                ListBox1.Items.Add(Strpcky)
+                                arrCk(SxInt, 0) = Mid(similarLine, 1, InStr(similarLine, " ") - 1)
+                                arrCk(SxInt, 1) = Trim(Mid(similarLine, InStr(similarLine, " ") + 1))
+                                ListBox1.Items.Add(similarLine)
                             Next
                             ' This path fills arrCk and the list itself and leaves without running
                             ' a query or the ListBox1.Enabled line at the end.
                             Exit Sub
                         End If
                     Case "组分"
-                        strArr = "select CM,CY from " + strck + " where (instr(CM,'" & sqlKy & "') > 0)"
+                        sqlStr = "select CM,CY from " + tableName + " where (instr(CM,'" & sqlKy & "') > 0)"
                     Case Else '无法分类的，仅针对单词表的
                         Dim xdInt As Integer                                    '2014-3-17
                         Dim xdstr As String
@@ -287,18 +287,18 @@ Partial Public Class Form1
                             If pcLb = "全部" Then
                                 Select Case xdstr
                                     Case "顺序"
-                                        strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
+                                        sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%')"
                                     Case "逆序"
                                         ' Reverse order matches by ending, e.g. key "tion" matches
                                         ' "nation".
-                                        strArr = "select CM,CY from " + strck + " where (right(CM,len('" & sqlKy & "'))='" & sqlKy & "')"
+                                        sqlStr = "select CM,CY from " + tableName + " where (right(CM,len('" & sqlKy & "'))='" & sqlKy & "')"
                                 End Select
                             Else
                                 Select Case xdstr
                                     Case "顺序"
-                                        strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
+                                        sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
                                     Case "逆序"
-                                        strArr = "select CM,CY from " + strck + " where (right(CM,len('" & sqlKy & "'))= '" & sqlKy & "' and instr(LB,'" & pcLb & "') > 0)"
+                                        sqlStr = "select CM,CY from " + tableName + " where (right(CM,len('" & sqlKy & "'))= '" & sqlKy & "' and instr(LB,'" & pcLb & "') > 0)"
                                 End Select
                             End If
                         Else  '这是该单词含有分级的情况
@@ -306,16 +306,16 @@ Partial Public Class Form1
                                 Select Case xdstr
                                     Case "顺序"
                                         ' Only words of exactly xdInt characters are returned.
-                                        strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and CM like '" & sqlKy & "%')"
+                                        sqlStr = "select CM,CY from " + tableName + " where (len(CM)=" & xdInt & " and CM like '" & sqlKy & "%')"
                                     Case "逆序"
-                                        strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and (right(CM,len('" & sqlKy & "'))= '" & sqlKy & "'))"
+                                        sqlStr = "select CM,CY from " + tableName + " where (len(CM)=" & xdInt & " and (right(CM,len('" & sqlKy & "'))= '" & sqlKy & "'))"
                                 End Select
                             Else
                                 Select Case xdstr
                                     Case "顺序"
-                                        strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
+                                        sqlStr = "select CM,CY from " + tableName + " where (len(CM)=" & xdInt & " and CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
                                     Case "逆序"
-                                        strArr = "select CM,CY from " + strck + " where (len(CM)=" & xdInt & " and right(CM,len('" & sqlKy & "'))=  '" & sqlKy & "' and instr(LB,'" & pcLb & "') > 0)"
+                                        sqlStr = "select CM,CY from " + tableName + " where (len(CM)=" & xdInt & " and right(CM,len('" & sqlKy & "'))=  '" & sqlKy & "' and instr(LB,'" & pcLb & "') > 0)"
                                 End Select
                             End If
                         End If
@@ -343,39 +343,39 @@ Partial Public Class Form1
                 End Select
                 Dim cxDm As String
                 cxDm = mnuCobSx.Text
-                ' Any other order choice leaves strArr empty, so no search runs.
+                ' Any other order choice leaves sqlStr empty, so no search runs.
                 If cxDm = "顺序" Then
                     If pcLb = "全部" Then
-                        strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
+                        sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%')"
                     Else
-                        strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
+                        sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
                     End If
                 ElseIf cxDm = "逆序" Then
                     If pcLb = "全部" Then
                         ' Reverse order matches the text after the first space, e.g. "aft" matches
                         ' "look after". With no space instr gives 0, so the whole CM is compared.
-                        strArr = "select CM,CY from " + strck + " where (mid(CM,instr(CM,' ')+1) like '" & sqlKy & "%')"
+                        sqlStr = "select CM,CY from " + tableName + " where (mid(CM,instr(CM,' ')+1) like '" & sqlKy & "%')"
                     Else
-                        strArr = "select CM,CY from " + strck + " where (mid(CM,instr(CM,' ')+1) like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
+                        sqlStr = "select CM,CY from " + tableName + " where (mid(CM,instr(CM,' ')+1) like '" & sqlKy & "%' and instr(LB,'" & pcLb & "') > 0)"
                     End If
                 End If
                 ' "任意词组" replaces any query built above with a plain prefix search without the LB
                 ' filter.
                 If strChper = "任意词组" Then
-                    strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
+                    sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%')"
                 End If
             Case ckType.yyqz
-                strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
+                sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%')"
             Case ckType.yyhz
-                strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
+                sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%')"
             Case ckType.yycg
-                strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
+                sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%')"
             Case ckType.yydj
-                strArr = "select CM,CY from " + strck + " where (CM like '" & sqlKy & "%')"
+                sqlStr = "select CM,CY from " + tableName + " where (CM like '" & sqlKy & "%')"
         End Select
         '开始搜索数据，检查搜索到的数据比对，首先面对的文字
-        If strArr <> Nothing Then
-            GetSeekData(strVel, strck, strArr)
+        If sqlStr <> Nothing Then
+            GetSeekData(dataFile, tableName, sqlStr)
         End If
         ListBox1.Enabled = True
     End Sub

@@ -11,17 +11,17 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Cases ending in Exit Sub fill the list themselves; the rest only set ckLb and dj and leave
+    ''' Cases ending in Exit Sub fill the list themselves; the rest only set ckLb and tableName and leave
     ''' the query to the shared part below.
     ''' </summary>
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        Dim db As String = TreeView1.SelectedNode.Text
-        Dim db1 As String = Nothing
-        Dim dj As String = Nothing
+        Dim nodeText As String = TreeView1.SelectedNode.Text
+        Dim parentText As String = Nothing
+        Dim tableName As String = Nothing
         ' Both context menus start disabled on every new selection.
         cnuSc.Enabled = False : cnuXc.Enabled = False
         ClearEnter()
-        Select Case db
+        Select Case nodeText
             Case "任意单词", "近义单词", "同根单词", "相似单词"
                 mnuDc.Image = My.Resources.dcyydp
                 mnuDc.Enabled = True
@@ -29,9 +29,9 @@ Partial Public Class Form1
                 Exit Sub
             Case "熟词本"   '一级菜单
                 Dim arrL As String() = Nothing
-                Dim sS As String = DirPath + "data\scb.txt"
-                If File.Exists(sS) Then
-                    ModFunction.ReadFileToArray(sS, arrL)
+                Dim bookFile As String = DirPath + "data\scb.txt"
+                If File.Exists(bookFile) Then
+                    ModFunction.ReadFileToArray(bookFile, arrL)
                     ' A book with five lines or fewer counts as empty.
                     If arrL IsNot Nothing AndAlso arrL.Length > 5 Then
                         Me.ListBox1.Items.Clear()
@@ -58,9 +58,9 @@ Partial Public Class Form1
                 Exit Sub
             Case "生词本"   '一级菜单
                 Dim arrL As String() = Nothing
-                Dim sS As String = DirPath + "data\xcb.txt"
-                If File.Exists(sS) Then
-                    ModFunction.ReadFileToArray(sS, arrL)
+                Dim bookFile As String = DirPath + "data\xcb.txt"
+                If File.Exists(bookFile) Then
+                    ModFunction.ReadFileToArray(bookFile, arrL)
                     If arrL IsNot Nothing AndAlso arrL.Length > 5 Then
                         Me.ListBox1.Items.Clear()
                         ReDim arrCk(arrL.Length - 1, 2)
@@ -84,7 +84,7 @@ Partial Public Class Form1
                 TextBox1.Visible = False
                 WebBrowser2.Width = 0
                 Dim file_array As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(DirPath + "image\", FileIO.SearchOption.SearchTopLevelOnly, "*.jpg")
-                Dim icount As Integer
+                Dim wordIndex As Integer
                 Me.ListBox1.Items.Clear()
                 ' One row more than there are images, so the last row stays empty.
                 ReDim arrCk(file_array.Count, 2)
@@ -97,9 +97,9 @@ Partial Public Class Form1
                     arrCk(m, 0) = fn
                     ' arrZhcm and arrZhcy run in parallel, so the meaning is read at the same
                     ' index; a name not found shows "未知".
-                    icount = Array.IndexOf(arrZhcm, fn)
-                    If icount >= 0 Then
-                        arrCk(m, 1) = arrZhcy(icount)
+                    wordIndex = Array.IndexOf(arrZhcm, fn)
+                    If wordIndex >= 0 Then
+                        arrCk(m, 1) = arrZhcy(wordIndex)
                     Else
                         arrCk(m, 1) = "未知"
                     End If
@@ -114,41 +114,41 @@ Partial Public Class Form1
                 ckLb = ckType.zhck
 
 
-                dj = "zhck"
+                tableName = "zhck"
             Case "句子"
                 mnuCobXd.Enabled = False : mnuCobSx.Enabled = False
                 WebBrowser2.Width = 0
                 sjfs = "jz"
             Case "词根"
                 ckLb = ckType.yycg
-                dj = "yycg"
+                tableName = "yycg"
                 mnuCobXd.Enabled = False : mnuCobSx.Enabled = False
             Case "前缀"
                 ckLb = ckType.yyqz
-                dj = "yyqz"
+                tableName = "yyqz"
             Case "后缀"
                 ckLb = ckType.yyhz
-                dj = "yyhz"
+                tableName = "yyhz"
             Case "析分单词"
                 ckLb = ckType.dcfj
-                dj = "dcfj"
+                tableName = "dcfj"
                 mnuCobXd.Enabled = False : mnuCobSx.Enabled = False
             Case "综合单词"
-                ckLb = ckType.zhck : dj = "zhck"
+                ckLb = ckType.zhck : tableName = "zhck"
                 mnuCobXd.Enabled = True : mnuCobSx.Enabled = True
             Case "分类单词"
-                ckLb = ckType.fldc : dj = "flck"
+                ckLb = ckType.fldc : tableName = "flck"
                 mnuCobXd.Enabled = False : mnuCobSx.Enabled = False
             Case "词组"
-                ckLb = ckType.zhcz : dj = "zhcz"
+                ckLb = ckType.zhcz : tableName = "zhcz"
                 mnuCobXd.Enabled = True : mnuCobSx.Enabled = True
             Case "同根词组"
-                Dim itmCollec As New Collection
-                Dim dbrf As String = DirPath + "data\czfl.txt", brevd As Boolean
-                If File.Exists(dbrf) Then
-                    brevd = ModFunction.ReadTextToCollection(dbrf, itmCollec)
-                    If brevd Then
-                        fill_treeleaf(itmCollec)
+                Dim leafTexts As New Collection
+                Dim rootsFile As String = DirPath + "data\czfl.txt", readOk As Boolean
+                If File.Exists(rootsFile) Then
+                    readOk = ModFunction.ReadTextToCollection(rootsFile, leafTexts)
+                    If readOk Then
+                        fill_treeleaf(leafTexts)
                     Else
                         MsgBox("文件受损！", MsgBoxStyle.Information, "提示")
                     End If
@@ -157,21 +157,21 @@ Partial Public Class Form1
                 End If
                 Exit Sub
             Case "英语短句"
-                ckLb = ckType.yydj : dj = "yydj"
+                ckLb = ckType.yydj : tableName = "yydj"
                 sjfs = "jz" : WebBrowser2.Width = 0
             Case "英语成语"
-                ckLb = ckType.yycy : dj = "yycy"
+                ckLb = ckType.yycy : tableName = "yycy"
                 sjfs = "jz" : WebBrowser2.Width = 0
             Case "成语英译"
-                ckLb = ckType.cyyy : dj = "cyyy"
+                ckLb = ckType.cyyy : tableName = "cyyy"
                 sjfs = "jz" : WebBrowser2.Width = 0
             Case Else
                 ' Nodes not named above take the combo state from their parent, and no query type
                 ' is set.
                 If TreeView1.SelectedNode.Parent IsNot Nothing Then
-                    db1 = TreeView1.SelectedNode.Parent.Text
-                    If db1 = "综合单词" Or db1 = "新概念英语" Or db1 = "职称英语" Or db1 = "词组" Or _
-                        db1 = "新概念英语词组" Or db1 = "职称英语词组" Then
+                    parentText = TreeView1.SelectedNode.Parent.Text
+                    If parentText = "综合单词" Or parentText = "新概念英语" Or parentText = "职称英语" Or parentText = "词组" Or _
+                        parentText = "新概念英语词组" Or parentText = "职称英语词组" Then
                         mnuCobXd.Enabled = True : mnuCobSx.Enabled = True
                     Else
                         mnuCobXd.Enabled = False : mnuCobSx.Enabled = False
@@ -181,61 +181,61 @@ Partial Public Class Form1
         End Select
 
         '---------------快捷子句查询分类检索-----------------
-        Dim fr As String, sel As String = Nothing
-        fr = DirPath + "data\" + dj + ".mdb"
-        Dim zt As String = "工农类,传媒类,地理类,生物类,器具类,工作类,交通类,科教类,金融类,经济类,生活类,体育类,文艺类,休闲类,政法类,其它类"
+        Dim dataFile As String, sql As String = Nothing
+        dataFile = DirPath + "data\" + tableName + ".mdb"
+        Dim topics As String = "工农类,传媒类,地理类,生物类,器具类,工作类,交通类,科教类,金融类,经济类,生活类,体育类,文艺类,休闲类,政法类,其它类"
         ' Node depth drives the query: level 5 is a classified-word leaf, level 2 is a child of a
         ' top topic, and any other depth only enables the typed search box.
-        Dim slen As Integer = TreeView1.SelectedNode.Level
-        If slen = 5 Then
+        Dim nodeLevel As Integer = TreeView1.SelectedNode.Level
+        If nodeLevel = 5 Then
             mnuText.Enabled = False
-            Dim fel5 As String = Nothing
-            Dim den As String = TreeView1.SelectedNode.FullPath
+            Dim level4Text As String = Nothing
+            Dim nodePath As String = TreeView1.SelectedNode.FullPath
             ' The path splits into one segment per level, so for a level-5 node segments 3 and 4
-            ' are its two nearest ancestors and db is its own text, giving FL1, FL2 and FL3 in
+            ' are its two nearest ancestors and nodeText is its own text, giving FL1, FL2 and FL3 in
             ' that order.
-            Dim arrWen As String() = den.Split("\")
-            db1 = arrWen(3) : fel5 = arrWen(4)
-            ' The level-3 text must occur inside the category list zt, otherwise no query runs.
-            If InStr(zt, db1) > 0 Then
-                ckLb = ckType.fldc : dj = "flck"
-                fr = DirPath + "data\" + dj + ".mdb"
+            Dim pathParts As String() = nodePath.Split("\")
+            parentText = pathParts(3) : level4Text = pathParts(4)
+            ' The level-3 text must occur inside the category list topics, otherwise no query runs.
+            If InStr(topics, parentText) > 0 Then
+                ckLb = ckType.fldc : tableName = "flck"
+                dataFile = DirPath + "data\" + tableName + ".mdb"
                 ' Single quotes in node text are doubled so they stay inside the SQL string
                 ' literals.
-                sel = "select CM,CY from " + dj + " where (FL1='" + Replace(db1, "'", "''") + "' and FL2='" + Replace(fel5, "'", "''") + "' and FL3='" + Replace(db, "'", "''") + "')"
-                GetSeekData(fr, dj, sel)
+                sql = "select CM,CY from " + tableName + " where (FL1='" + Replace(parentText, "'", "''") + "' and FL2='" + Replace(level4Text, "'", "''") + "' and FL3='" + Replace(nodeText, "'", "''") + "')"
+                GetSeekData(dataFile, tableName, sql)
             End If
-        ElseIf slen = 2 Then
+        ElseIf nodeLevel = 2 Then
             mnuText.Enabled = False
-            db1 = TreeView1.SelectedNode.Parent.Text
-            If db1 = "成语英译" Then     '接此前SQL语句,定位查询"成语英译"等数据
+            parentText = TreeView1.SelectedNode.Parent.Text
+            If parentText = "成语英译" Then     '接此前SQL语句,定位查询"成语英译"等数据
                 WebBrowser2.Width = 0 : sjfs = "jz"
-                dj = "cyyy" : ckLb = ckType.cyyy
-                Dim cyHa As String() = New String() {"一画", "二画", "三画", "四画", "五画", "六画", "七画", "八画", "九画", "十画", "十一画", "十二画", "十三画", "十四画", "十五画"}
-                Dim ih As Integer = Array.IndexOf(cyHa, db)
-                fr = DirPath + "data\" + dj + ".mdb"
+                tableName = "cyyy" : ckLb = ckType.cyyy
+                Dim strokeNames As String() = New String() {"一画", "二画", "三画", "四画", "五画", "六画", "七画", "八画", "九画", "十画", "十一画", "十二画", "十三画", "十四画", "十五画"}
+                Dim strokeIndex As Integer = Array.IndexOf(strokeNames, nodeText)
+                dataFile = DirPath + "data\" + tableName + ".mdb"
                 ' The stroke number is the list position plus one, for example "三画" gives BH=3;
                 ' text not in the list gives BH=0.
-                sel = "select YY,HY from " + dj + " where (BH=" & (ih + 1) & ")"
-            ElseIf db1 = "英语成语" Then
-                WebBrowser2.Width = 0 : dj = "yycy" : ckLb = ckType.yycy
-                fr = DirPath + "data\" + dj + ".mdb"
-                sel = "select CM,CY from " + dj + " where (FL1='" + Replace(db, "'", "''") + "')"
+                sql = "select YY,HY from " + tableName + " where (BH=" & (strokeIndex + 1) & ")"
+            ElseIf parentText = "英语成语" Then
+                WebBrowser2.Width = 0 : tableName = "yycy" : ckLb = ckType.yycy
+                dataFile = DirPath + "data\" + tableName + ".mdb"
+                sql = "select CM,CY from " + tableName + " where (FL1='" + Replace(nodeText, "'", "''") + "')"
             End If
             ' Only the two parents above build a query; other level-2 nodes fall back to the typed
             ' search prompt.
-            If sel <> Nothing Then
-                GetSeekData(fr, dj, sel)
+            If sql <> Nothing Then
+                GetSeekData(dataFile, tableName, sql)
             Else
                 mnuText.Enabled = True
                 mnuText.Text = "键入查询内容后回车" : mnuText.Focus()
             End If
         Else
             If TreeView1.SelectedNode.Parent IsNot Nothing Then
-                db1 = TreeView1.SelectedNode.Parent.Text
+                parentText = TreeView1.SelectedNode.Parent.Text
             End If
             ' Children of "同根词组" skip the prompt because the block below queries them directly.
-            If db1 <> "同根词组" Then
+            If parentText <> "同根词组" Then
                 mnuText.Enabled = True
                 mnuText.Text = "键入查询内容后回车" : mnuText.Focus()
             End If
@@ -244,20 +244,20 @@ Partial Public Class Form1
         ' This runs after the depth-based query for every node that has a parent, so its settings
         ' win over those made above.
         If TreeView1.SelectedNode.Parent IsNot Nothing Then
-            db1 = TreeView1.SelectedNode.Parent.Text
-            If db1 = "句子" Or db1 = "英语成语" Or db1 = "成语英译" Or db1 = "查询" Then
+            parentText = TreeView1.SelectedNode.Parent.Text
+            If parentText = "句子" Or parentText = "英语成语" Or parentText = "成语英译" Or parentText = "查询" Then
                 mnuCobXd.Enabled = False : mnuCobSx.Enabled = False
-            ElseIf db1 = "同根词组" Then
+            ElseIf parentText = "同根词组" Then
                 mnuText.Text = "" : ckLb = ckType.zhcz
-                dj = "zhcz"
-                fr = DirPath + "data\" + dj + ".mdb"
+                tableName = "zhcz"
+                dataFile = DirPath + "data\" + tableName + ".mdb"
                 ' Prefix match, so a node "take" also returns phrases such as "take off".
-                sel = "select CM,CY from " + dj + " where (CM like '" + Replace(db, "'", "''") + "%')"
-                GetSeekData(fr, dj, sel)
+                sql = "select CM,CY from " + tableName + " where (CM like '" + Replace(nodeText, "'", "''") + "%')"
+                GetSeekData(dataFile, tableName, sql)
             End If
             StopSjbut()
             ' Children of "识记" only allow fixing a word, not the other two menus.
-            If db1 = "识记" Then
+            If parentText = "识记" Then
                 mnuDc.Enabled = True : mnuBjtxz.Enabled = False : mnuCqbjt.Enabled = False
             Else
                 mnuBjtxz.Enabled = True : mnuCqbjt.Enabled = True
@@ -266,7 +266,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub ListL1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
+    Private Sub ListBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
 
         ' An empty list draws nothing at all, not even the background.
         Dim i As Int16 = ListBox1.Items.Count : '节点的大小以i的大小来定义

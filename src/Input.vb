@@ -23,7 +23,7 @@ Public Class Input
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butQx.Click
+    Private Sub butQx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butQx.Click
         ' Cancel also clears the hint on the main window's menu.
         MeForm.mnuText.Text = ""
         Me.Close()
@@ -37,8 +37,8 @@ Public Class Input
         Dim j, i As Integer
         strNodeText = MeForm.TreeView1.SelectedNode.Text
         '查询内容
-        Dim strFSJ As String = "zhck"
-        Dim strSQL As String = DirPath & "data/" & strFSJ & ".mdb"
+        Dim tableName As String = "zhck"
+        Dim dataFile As String = DirPath & "data/" & tableName & ".mdb"
         Dim strSelect As String = Nothing
         ListBox1.Items.Clear()
         strCk = TextBox1.Text
@@ -50,7 +50,7 @@ Public Class Input
                 Else
                     ' Single quotes are doubled so the typed keyword stays inside the SQL string
                     ' literal.
-                    strSelect = "select CM,CY from " & strFSJ & " where (instr(CY,'" & Replace(strCk, "'", "''") & "')>0)"
+                    strSelect = "select CM,CY from " & tableName & " where (instr(CY,'" & Replace(strCk, "'", "''") & "')>0)"
                 End If
 
             Case "同根单词"
@@ -58,7 +58,7 @@ Public Class Input
                     TextBox1.Text = "英文关键词不宜过长！"
                     Exit Sub
                 Else
-                    strSelect = "select CM,CY from " & strFSJ & " where (instr(CM,'" & Replace(strCk, "'", "''") & "') > 0)"
+                    strSelect = "select CM,CY from " & tableName & " where (instr(CM,'" & Replace(strCk, "'", "''") & "') > 0)"
                 End If
 
             Case "相似单词"
@@ -133,16 +133,16 @@ Public Class Input
                     Dim strKsZm As String
                     strKsZm = Replace(cobABC.Text, "'", "''")
                     ' LIKE 'A%' keeps only words that begin with the chosen letter.
-                    strSelect = "select CM,CY from " & strFSJ & " where (CM like '" & strKsZm & "%' and instr(LB,'" & strSbLb & "') > 0)"
+                    strSelect = "select CM,CY from " & tableName & " where (CM like '" & strKsZm & "%' and instr(LB,'" & strSbLb & "') > 0)"
                 ElseIf cobCx.Text = "随机方式" Then
-                    strSelect = "select CM,CY from " & strFSJ & " where (instr(LB,'" & strSbLb & "') > 0)"
+                    strSelect = "select CM,CY from " & tableName & " where (instr(LB,'" & strSbLb & "') > 0)"
                 End If
 
             Case Else
                 MsgBox("请在树视图中选择识记方式！", MsgBoxStyle.Information, "提示")
                 Exit Sub
         End Select
-        blnCk = ModSub.DataSeek(strSQL, strFSJ, strSelect)
+        blnCk = ModSub.DataSeek(dataFile, tableName, strSelect)
         intSl = MdbTable.Rows.Count  '--获取查询结果中的记录数
         If blnCk And intSl > 0 Then
             ReDim arrCk(intSl - 1, 2)
@@ -151,20 +151,20 @@ Public Class Input
                 Dim objCol As New Collection()  '---用集合对象来存储随机数，
                 ' Val reads the leading digits, so "15个" gives 15. Text with no leading number
                 ' gives 0.
-                Dim dbl As Integer = Val(cobZsxz.Text) '---随机数的数目
+                Dim wordCount As Integer = Val(cobZsxz.Text) '---随机数的数目
                 ' A count of 0 means every row the query returned is taken.
-                If dbl = 0 Then dbl = intSl '---如果选择任意单词时，要记忆全部单词。
+                If wordCount = 0 Then wordCount = intSl '---如果选择任意单词时，要记忆全部单词。
                 ' Asking for more words than rows would leave no unused index for the retry loop,
                 ' so the count is capped at the row count.
-                If dbl > intSl Then dbl = intSl
+                If wordCount > intSl Then wordCount = intSl
                 Dim intS As Integer
                 ' Shrinks arrCk from all rows to only the drawn ones, so the sizing above applies
                 ' only to alphabetical mode.
-                ReDim arrCk(dbl - 1, 2)
-                For i = 1 To dbl
+                ReDim arrCk(wordCount - 1, 2)
+                For i = 1 To wordCount
 Mark:
                     ' Indexes already drawn are kept as Collection keys, so a repeat draw jumps
-                    ' back to Mark and tries again. Because dbl is capped at intSl, enough unused
+                    ' back to Mark and tries again. Because wordCount is capped at intSl, enough unused
                     ' indexes always remain and the loop ends. For example, with 12 rows and "7个",
                     ' 7 different rows are drawn.
                     intS = Int(Rnd() * intSl)
@@ -211,7 +211,7 @@ Mark:
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDr.Click
+    Private Sub butDr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDr.Click
 
         Dim colx As ListBox.SelectedObjectCollection = ListBox1.SelectedItems
         Dim i As Integer
@@ -224,13 +224,13 @@ Mark:
 
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobABC.SelectedIndexChanged
+    Private Sub cobABC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobABC.SelectedIndexChanged
         ' A new start letter clears results that were generated for the previous letter.
         ListBox1.Items.Clear()
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butQd.Click
+    Private Sub butQd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butQd.Click
         Dim s, arrCM1(), strabc As String
         Dim lstTemp As ArrayList
         Dim i, intSl, intRow As Integer
@@ -325,7 +325,7 @@ Mark:
 
     End Sub
 
-    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobCx.SelectedIndexChanged
+    Private Sub cobCx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobCx.SelectedIndexChanged
         If cobCx.Text = "音序方式" Then
             cobABC.Enabled = True
             ListBox1.Items.Clear()

@@ -147,7 +147,7 @@ FH1:
         End If
         Return True
     End Function
-    Public Function ReadImgForStream555(ByVal imgFile As String) As Bitmap
+    Public Function ReadImgForStream(ByVal imgFile As String) As Bitmap
         Dim bmImage As New Bitmap(imgFile)
         Dim theImage As Byte()
 
@@ -392,8 +392,8 @@ FH1:
             intNo = CountSonString(strSource, strDivide)
 
             If shrNo <= intNo - 1 Then
-                shrStartNo = SonIndexMonth(strSource, strDivide, shrNo)
-                shrEndNo = SonIndexMonth(strSource, strDivide, shrNo + 1)
+                shrStartNo = SonIndexMother(strSource, strDivide, shrNo)
+                shrEndNo = SonIndexMother(strSource, strDivide, shrNo + 1)
                 If shrStartNo * shrEndNo > 1 Then
                     strReturn = Mid(strSource, shrStartNo + 1, shrEndNo - shrStartNo - 1)
                 End If
@@ -405,31 +405,31 @@ FH1:
     '   版本:V3.版
     '   建立:   4.4.26
     '   功能:   枚举查询拆词次数
-    '           SonIndexMonth("qxw:wer:fwe:fwe:fwe:fe", ":", 2)
+    '           SonIndexMother("qxw:wer:fwe:fwe:fwe:fe", ":", 2)
     '=================================================================
-    Public Function SonIndexMonth(ByVal strMonther As String, ByVal strSon As String, Optional ByVal shrNo As Short = 1) As Short
+    Public Function SonIndexMother(ByVal strMother As String, ByVal strSon As String, Optional ByVal shrNo As Short = 1) As Short
         '枚举拆词后的几个位置。返回shrNo所在的位置
         Dim intPos As Short
         Dim shrIntNo As Short
-        SonIndexMonth = 0
+        SonIndexMother = 0
 
-        If InStr(strMonther, strSon) > 0 Then
+        If InStr(strMother, strSon) > 0 Then
             Dim shrStartNo As Short
             Dim shrPosNo As Short
             shrStartNo = 1
             Do
-                shrPosNo = InStr(shrStartNo, strMonther, strSon)
+                shrPosNo = InStr(shrStartNo, strMother, strSon)
                 '文本中拆词查询
                 If shrPosNo > 0 Then
                     shrIntNo = shrIntNo + 1
                     If shrIntNo = shrNo Then
-                        SonIndexMonth = shrPosNo
+                        SonIndexMother = shrPosNo
                     End If
                     shrStartNo = shrPosNo + 1
                 End If
             Loop Until shrPosNo <= 0
         End If
-        Return SonIndexMonth
+        Return SonIndexMother
     End Function
     '=================================================================
     '   版本:V3.版
@@ -437,17 +437,17 @@ FH1:
     '   功能:   拆词查询
     '           CountSonString("31>j*jf'weif'weif3e'fe", "'")
     '=================================================================
-    Public Function CountSonString(ByVal strMonther As String, ByVal strSon As String) As Short
+    Public Function CountSonString(ByVal strMother As String, ByVal strSon As String) As Short
         '拆词查询
         Dim shrStartNo As Short
         Dim shrPosNo As Short
         Dim shrIntNo As Short
 
         CountSonString = 0
-        If InStr(strMonther, strSon) > 0 Then
+        If InStr(strMother, strSon) > 0 Then
             shrStartNo = 1
             Do
-                shrPosNo = InStr(shrStartNo, strMonther, strSon)
+                shrPosNo = InStr(shrStartNo, strMother, strSon)
                 '文本中拆词查询
                 If shrPosNo > 0 Then
                     shrIntNo = shrIntNo + 1
@@ -464,11 +464,11 @@ FH1:
     '   调用:   Me.TextBox_Text.Text = gfStrTextToLine("你是狗!吗？为什么？！我不是啊，！", "。")
     '=================================================================
     Public Function gfStrTextToLine(ByVal strSource As String, ByVal strFgf As String) As String
-        Dim i, shr_BFCSConunt As Byte
+        Dim i, shr_BFCSCount As Byte
         Dim strReturn As String = Nothing
         strSource = strFgf + strSource + strFgf
-        shr_BFCSConunt = CountSonString(strSource, strFgf)
-        For i = 1 To shr_BFCSConunt - 1
+        shr_BFCSCount = CountSonString(strSource, strFgf)
+        For i = 1 To shr_BFCSCount - 1
             strReturn = strReturn + GetSonString(strSource, strFgf, i) & vbCrLf '分开一句话
         Next
         Return strReturn
@@ -873,7 +873,7 @@ FH1:
         Dim pos3 As Byte
         pos2 = InStr(strWord, "；")
         pos1 = InStr(strWord, "，")
-        pos3 = SonIndexMonth(strWord, "，", 2)
+        pos3 = SonIndexMother(strWord, "，", 2)
         If pos2 > 0 Then
             alistResult.Add(Mid(strWord, 1, pos1 - 1))
             alistResult.Add(Mid(strWord, pos1 + 1, pos2 - pos1 - 1))
@@ -1153,7 +1153,7 @@ FH1:
             lineNum = 3 '不需要加个判断,因为要为数=>字符串才可以用vbCrLf
             str_DhPos = InStr(strSource, "，")
             strFirst = Mid(strSource, 1, str_DhPos)
-            intDhCount = SonIndexMonth(strSource, "，", 2)
+            intDhCount = SonIndexMother(strSource, "，", 2)
             strNext = Mid(strSource, str_DhPos + 1, intDhCount - str_DhPos)
             strThird = Mid(strSource, intDhCount + 1)
             strReturn = strFirst & vbCrLf & strNext & vbCrLf & strThird
@@ -1168,7 +1168,7 @@ FH1:
             shrMaxLine = shrTmpNumber(2)
         ElseIf lngFhqs = 3 Then
             lineNum = 2 '不需要加个判断,因为要为数=>字符串才可以用vbCrLf
-            intDhCount = SonIndexMonth(strSource, "，", 2)
+            intDhCount = SonIndexMother(strSource, "，", 2)
             strFirst = Mid(strSource, 1, intDhCount)
             strNext = Mid(strSource, intDhCount + 1)
             strReturn = strFirst & vbCrLf & strNext

@@ -891,7 +891,7 @@ dcEnd:
             ByVal myFont As Font, _
             ByVal myPoint As Point, _
             ByVal blnNx As Boolean) As Bitmap
-        Dim Bmpdb As Bitmap
+        Dim textureBitmap As Bitmap
 
         Dim imgArea As Integer
         '动态确定字体大小
@@ -909,7 +909,7 @@ dcEnd:
         Dim Height As Integer = myBitmapIn.Height
         Dim myBitmapOut As Bitmap = New Bitmap(Width, Height)
         Dim g As Graphics = Graphics.FromImage(myBitmapOut)
-        Dim wordSze As SizeF = g.MeasureString(myWord, myFont)
+        Dim wordSize As SizeF = g.MeasureString(myWord, myFont)
         Dim brush1 As Brush = Brushes.Black
         Dim brush2 As Brush = Brushes.White
         Dim brush3 As Brush = New SolidBrush(Color.FromArgb(80, 255, 255, 255))
@@ -927,8 +927,8 @@ dcEnd:
             g.DrawString(myWord, myFont, brush3, Width - 1, Height - 1)
             g.DrawString(myWord, myFont, brush1, Width + 2, Height + 2)
         End If
-        Dim cxWidth As Integer = wordSze.Width
-        Dim cxHeight As Integer = wordSze.Height
+        Dim cxWidth As Integer = wordSize.Width
+        Dim cxHeight As Integer = wordSize.Height
 
         Dim rectangle1 As Rectangle
         Dim rectangle2 As Rectangle
@@ -936,41 +936,41 @@ dcEnd:
         rectangle1 = New Rectangle(0, 0, cxWidth, cxHeight)
         rectangle2 = New Rectangle(Width, Height, cxWidth, cxHeight)
 
-        Bmpdb = New Bitmap(cxWidth, cxHeight)
+        textureBitmap = New Bitmap(cxWidth, cxHeight)
 
-        Dim Compozbit As System.Drawing.Graphics = Graphics.FromImage(Bmpdb)
-        Compozbit.DrawImage(myBitmapIn, rectangle1, rectangle2, GraphicsUnit.Pixel)
+        Dim textureGraphics As System.Drawing.Graphics = Graphics.FromImage(textureBitmap)
+        textureGraphics.DrawImage(myBitmapIn, rectangle1, rectangle2, GraphicsUnit.Pixel)
 
-        Dim brush As TextureBrush = New TextureBrush(Bmpdb)
+        Dim brush As TextureBrush = New TextureBrush(textureBitmap)
         g.DrawString(myWord, myFont, brush, Width, Height)
         DrawWordImg = myBitmapOut
         g.Dispose()
         g = Nothing
-        Compozbit.Dispose()
-        Compozbit = Nothing
+        textureGraphics.Dispose()
+        textureGraphics = Nothing
         brush.Dispose()
         brush3.Dispose()
-        Bmpdb.Dispose()
+        textureBitmap.Dispose()
     End Function
     Friend Sub DownFile(ByVal URL As String, ByVal Filename As String)
         Dim myHttpWebRequest As HttpWebRequest = CType(WebRequest.Create(URL), HttpWebRequest)
         myHttpWebRequest.Timeout = 5000  '   设置   连接超时时间 
         '   获得   HTTP   响应  
         Dim myHttpWebResponse As HttpWebResponse = CType(myHttpWebRequest.GetResponse(), HttpWebResponse)
-        Dim receviceStream As Stream = myHttpWebResponse.GetResponseStream()
+        Dim receiveStream As Stream = myHttpWebResponse.GetResponseStream()
         '   创建本地文件写入流 
         Dim stream As Stream = New FileStream(Filename, FileMode.Create)
         Dim i As Integer
         Dim by() As Byte = New Byte(1024) {}
         Try
-            i = receviceStream.Read(by, 0, by.Length)
+            i = receiveStream.Read(by, 0, by.Length)
             While (i > 0)
                 stream.Write(by, 0, i)
-                i = receviceStream.Read(by, 0, by.Length)
+                i = receiveStream.Read(by, 0, by.Length)
             End While
         Finally
             stream.Close()
-            receviceStream.Close()
+            receiveStream.Close()
         End Try
     End Sub
     Friend Sub FileDown(ByVal URL As String, ByVal saveFile As String)
