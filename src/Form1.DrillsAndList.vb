@@ -1,5 +1,4 @@
 Imports System.Drawing.Bitmap
-Imports SHDocVw
 Imports SpeechLib
 Imports System.Threading
 Imports System.Drawing.Drawing2D
