@@ -104,7 +104,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub but1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butQr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ListBox1.SelectedIndex = -1 Then Exit Sub
         Dim DirImg As String
         DirImg = DirPath & "image\" & strCm & ".jpg"
@@ -114,7 +114,7 @@ Partial Public Class Form1
         ClearEnter()
     End Sub
 
-    Private Sub but2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butQc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ListBox1.SelectedIndex = -1 Then Exit Sub
         Dim DirImg As String, W As Integer, H As Integer, gh As Graphics
         DirImg = DirPath & "image\" & strCm & ".jpg"
@@ -275,7 +275,7 @@ SCLOOP:                 Idx1 = 5 + Int(Rnd() * (sum - 5))
         If Form1Show = False Then Exit Sub
         Dim item As String : item = mnuCobBzfs.Text
         If item = "键盘输入" Then
-            but2_Clicked(sender, Nothing)
+            butQc_Click(sender, Nothing)
             ' Removing a control inside For Each can skip the one after it, so a second pass
             ' picks up a button missed in the first.
             For i = 1 To 2

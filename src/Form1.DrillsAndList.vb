@@ -627,13 +627,13 @@ A1:             gpg.DrawImage(myBitmapImg, 0, 0)
             PictureBox1.Image = pictureTextImg
             mouseGraph = Graphics.FromImage(pictureTextImg)
             If mnuCobBzfs.Text = "鼠标拖写" Then
-                Dim but1 As New Button With {.Text = "确认", .BackColor = Color.White}
-                Dim but2 As New Button With {.Text = "清除", .BackColor = Color.White}
-                but1.Location = New Point(PictureBox1.Width - 2 * but1.Width - 20, PictureBox1.Height - but1.Height - 10)
-                but2.Location = New Point(PictureBox1.Width - but2.Width - 10, but1.Top)
-                AddHandler but1.Click, AddressOf but1_Clicked
-                AddHandler but2.Click, AddressOf but2_Clicked
-                PictureBox1.Controls.Add(but1) : PictureBox1.Controls.Add(but2)
+                Dim butQr As New Button With {.Text = "确认", .BackColor = Color.White}
+                Dim butQc As New Button With {.Text = "清除", .BackColor = Color.White}
+                butQr.Location = New Point(PictureBox1.Width - 2 * butQr.Width - 20, PictureBox1.Height - butQr.Height - 10)
+                butQc.Location = New Point(PictureBox1.Width - butQc.Width - 10, butQr.Top)
+                AddHandler butQr.Click, AddressOf butQr_Click
+                AddHandler butQc.Click, AddressOf butQc_Click
+                PictureBox1.Controls.Add(butQr) : PictureBox1.Controls.Add(butQc)
             End If
             Exit Sub
         End If

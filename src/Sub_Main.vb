@@ -114,7 +114,7 @@ Module Sub_Main
         blnReg = False
         ' GetUpInfo runs on its own thread alongside the file clearing and the main form, and only
         ' when the link check passed.
-        If netLink = True Then Dim thread01 As New Thread(AddressOf GetUpInfo) : thread01.Start()
+        If netLink = True Then Dim upInfoThread As New Thread(AddressOf GetUpInfo) : upInfoThread.Start()
         Dim files As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
         ' Every .mdb under the data folder, subfolders included, is removed on each start. Without
         ' the folder there is nothing to remove, and the missing settings end the start.
