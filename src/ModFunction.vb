@@ -126,7 +126,7 @@ Module ModFunction
     Public Function GetSjs(ByVal bqs As Integer, ByVal fws As Integer, ByVal gs As Integer, ByRef arrSjs() As Integer) As Boolean
         Randomize()
         Dim dcollect As New VB.Collection
-        Dim flag As Boolean = False
+        Dim bqsDrawn As Boolean = False
         ReDim arrSjs(0 To gs - 1)
         For i As Integer = 1 To gs
 FH1:
@@ -135,12 +135,12 @@ FH1:
             If Not dcollect.Contains(sjs.ToString) Then
                 dcollect.Add(i, sjs.ToString)
                 arrSjs(i - 1) = sjs
-                If sjs = bqs Then flag = True
+                If sjs = bqs Then bqsDrawn = True
             Else
                 GoTo FH1
             End If
         Next
-        If flag = False Then
+        If bqsDrawn = False Then
             Dim xb As Integer
             xb = Int(Rnd() * gs)
             arrSjs(xb) = bqs
@@ -1607,16 +1607,16 @@ re:         int_sjs = shrMin + CShort(Rnd() * (shrMax - shrMin))
         End If
         LY = 0
         LM = 0
-Label1:
+YearStart:
         If zhjz(LM) < 4095 Then
             LT = 11
         Else
             LT = 12
         End If
         LS = LT
-Label2:
+NextMonth:
         If LS < 0 Then
-            GoTo Label5
+            GoTo YearDone
         End If
         LC = zhjz(LM)
         For n = 1 To LS
@@ -1625,18 +1625,18 @@ Label2:
         LC = LC Mod 2
         If SD <= (29 + LC) Then
             LY = 1
-            GoTo Label5
+            GoTo YearDone
         End If
         SD = SD - 29 - LC
         LS = LS - 1
-        GoTo Label2
-Label5:
+        GoTo NextMonth
+YearDone:
         If LY = 1 Then
-            GoTo Label6
+            GoTo DayFound
         End If
         LM = LM + 1
-        GoTo Label1
-Label6:
+        GoTo YearStart
+DayFound:
         LY = 1921 + LM
         LM = LT - LS + 1
         LD = SD

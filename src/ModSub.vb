@@ -625,8 +625,8 @@ dcEnd:
                     End If
                     Sub_Main.arrCk(getMc, 2) = Sub_Main.strFj
                 End If
-                Dim arrCa_Temp() As String
-                arrCa_Temp = Sub_Main.strFj.Split("+")
+                Dim wordParts() As String
+                wordParts = Sub_Main.strFj.Split("+")
                 Dim minIndex As Integer
                 Dim PyN As SizeF
                 Dim bmG As Graphics
@@ -634,12 +634,12 @@ dcEnd:
                 bmG = Graphics.FromImage(Bitmap)
                 bmG.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
                 minIndex = 0
-                For i As Integer = 0 To arrCa_Temp.Length - 1
-                    arrCb = arrCa_Temp(i)
+                For i As Integer = 0 To wordParts.Length - 1
+                    arrCb = wordParts(i)
                     If i = 0 Then
                         minIndex = 0
                     Else
-                        PyN = ModFunction.GetWordSize(arrCa_Temp(i - 1), BmFont)
+                        PyN = ModFunction.GetWordSize(wordParts(i - 1), BmFont)
                         minIndex = minIndex + (PyN.Width - 28 + i)
                     End If
                     bmG.DrawString(arrCb, BmFont, Sub_Main.fshb(i), minIndex, 0)

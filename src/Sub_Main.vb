@@ -32,11 +32,11 @@ Module Sub_Main
     Public mouseGraph As Graphics
 
     ''' <summary>
-    ''' 提示信息时段数据表
+    ''' 识记教材
     ''' </summary>
     Public SjSb As String
     ''' <summary>
-    ''' 背景颜色
+    ''' 标注颜色
     ''' </summary>
     Public bzColor As Color = Color.Black
     ''' <summary>
@@ -48,16 +48,16 @@ Module Sub_Main
     ''' </summary>
     Public collCmIdImg As New Collection
     ''' <summary>
-    ''' 存放寻宋更新的数据
+    ''' 查询结果，每行为单词、词义等列
     ''' </summary>
     Public arrCk(,) As String
     Public DirPath, BaiduTpID, BaiduTpArr, BdBbh, NetBbh As String
     ''' <summary>
-    ''' 返回网盘中上传的对现移码的寻宋方式
+    ''' 查询方式，当前单词
     ''' </summary>
     Public CxFs, strCm As String
     ''' <summary>
-    ''' 返回网盘中上传的对现移的寻宋方式
+    ''' 单词各部分的词义串与单词分解串，各部分以"+"相连
     ''' </summary>
     Public strCz, strFj As String
     Public blnSeekStart As Boolean
