@@ -11,7 +11,7 @@ Partial Public Class Form1
     Public Shared ystUrl As New Collection
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ini As String
+        Dim configFile As String
         ' This turns off the WinForms exception for touching controls from a thread other than the
         ' one that created them.
         Control.CheckForIllegalCrossThreadCalls = False
@@ -32,15 +32,15 @@ Partial Public Class Form1
         ' A zero width hides WebBrowser2 while leaving the control in place.
         WebBrowser2.Width = 0
         ' DirPath is joined without a separator, so it must already end with a backslash.
-        ini = DirPath & "data\config.xml"
-        If File.Exists(ini) Then
-            Dim sjsb As String = ReadXml(ini, "识记教材", "title")
-            mnuCobSjsb.Text = sjsb
+        configFile = DirPath & "data\config.xml"
+        If File.Exists(configFile) Then
+            Dim setting As String = ReadXml(configFile, "识记教材", "title")
+            mnuCobSjsb.Text = setting
             ' The chosen textbook is also kept in SjSb, not only shown in the combo box.
-            Sub_Main.SjSb = sjsb
+            Sub_Main.SjSb = setting
 
-            sjsb = ReadXml(ini, "读音速度", "title")
-            mnuCobSd.Text = sjsb
+            setting = ReadXml(configFile, "读音速度", "title")
+            mnuCobSd.Text = setting
 
             ' SAPI voice rate runs from -10 to 10. Any other text leaves the rate as it was.
             Select Case mnuCobSd.Text
@@ -56,8 +56,8 @@ Partial Public Class Form1
                     MyVoice.Rate = -10
             End Select
 
-            sjsb = ReadXml(ini, "读音音量", "title")
-            mnuCobYl.Text = sjsb
+            setting = ReadXml(configFile, "读音音量", "title")
+            mnuCobYl.Text = setting
             ' SAPI volume runs from 0 to 100. Any other text leaves the volume as it was.
             Select Case mnuCobYl.Text
                 Case "小声"

@@ -76,7 +76,7 @@ Module ModSub
         Dim oCy As Collection
         Dim arrZhcyType() As String, ycStr As String
         Dim blnFind As Boolean
-        Dim dtTxt, dtSqlstr, txtMemo, tbName, sqlStr, jycStr As String
+        Dim meaning, dataFile, txtMemo, tbName, sqlStr, jycStr As String
         Dim yPos As Integer, jcCt As Integer, jcSt As Integer
         Dim xPos As Integer, jcIndex As Integer, fcIndex As Integer
         Dim getYc As String, bjCy As String
@@ -91,16 +91,16 @@ Module ModSub
         Sub_Main.pictureTextImg = New Bitmap(bitmapWidth, bitmapHeight)
         Dim Tyg As Graphics = Graphics.FromImage(Sub_Main.pictureTextImg)
         Tyg.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        dtTxt = Sub_Main.arrCk(listIndex, 1)
+        meaning = Sub_Main.arrCk(listIndex, 1)
         Tyg.DrawString(Sub_Main.strCm, BmFont, Brushes.Aqua, xPos, yPos)
-        Tyg.DrawString(dtTxt, New Font("宋体", 12), Brushes.Yellow, xPos + cmSize.Width + 40, yPos + 10)
+        Tyg.DrawString(meaning, New Font("宋体", 12), Brushes.Yellow, xPos + cmSize.Width + 40, yPos + 10)
         yPos = yPos + BmFont.Height + 20
         Tyg.DrawLine(Pens.Green, New Point(0, yPos), New Point(Sub_Main.MeForm.PictureBox1.Width, yPos))
 
         tbName = "jycb"
-        dtSqlstr = Sub_Main.DirPath & "data/" & tbName & ".mdb"
+        dataFile = Sub_Main.DirPath & "data/" & tbName & ".mdb"
         sqlStr = "select CM,CY from " & tbName & " where (instr(CM,' " & Replace(Sub_Main.strCm, "'", "''") & ",') > 0)"
-        blnFind = DataSeek(dtSqlstr, tbName, sqlStr)
+        blnFind = DataSeek(dataFile, tbName, sqlStr)
         jcSt = Sub_Main.MdbTable.Rows.Count
         jcIndex = 0
         If jcSt > 0 And blnFind = True Then
@@ -132,7 +132,7 @@ Module ModSub
         '取词义中的词性
         arrType = {"n.", "ad.", "v.", "adj.", "a.", "vt.", "vi.", "ad."}
         For i As Integer = 0 To UBound(arrType)
-            If InStr(dtTxt, arrType(i)) > 0 Then
+            If InStr(meaning, arrType(i)) > 0 Then
                 oCy.Add(arrType(i))
             End If
         Next
@@ -144,7 +144,7 @@ Module ModSub
             Next
         End If
         Dim sjList() As String = Nothing '相似词语
-        blnFind = ModFunction.CyFc(dtTxt, sjList)
+        blnFind = ModFunction.CyFc(meaning, sjList)
         Dim xsCy As Collection
         xsCy = New Collection
         For i As Integer = 1 To sjList.Length
@@ -192,10 +192,10 @@ Module ModSub
         Dim fyc As String
         fyc = Nothing
         tbName = "fycb"
-        dtSqlstr = Sub_Main.DirPath & "data/" & tbName & ".mdb"
+        dataFile = Sub_Main.DirPath & "data/" & tbName & ".mdb"
         Sub_Main.strCm = " " & Sub_Main.strCm & " "
         sqlStr = "select CM from " & tbName & " where (instr(CM,'" & Replace(Sub_Main.strCm, "'", "''") & "') > 0)"
-        blnFind = DataSeek(dtSqlstr, tbName, sqlStr)
+        blnFind = DataSeek(dataFile, tbName, sqlStr)
         jcSt = Sub_Main.MdbTable.Rows.Count
         If jcSt > 0 And blnFind = True Then
             For i As Integer = 0 To jcSt - 1
@@ -251,7 +251,7 @@ Module ModSub
         Sub_Main.strFj = Nothing
         Dim i, j, k, fi, jcTt As Integer
         Dim fcIndex As Integer = InStr(word, "-")
-        Dim dtTxt As String, dtSqlstr As String, ckTable As String
+        Dim tableName As String, dataFile As String, sqlStr As String
         Dim blnFind As Boolean
         Dim qz As String, hz As String, keyCg As String, cgWord As String, fl As String, cgStem As String
         Dim qzxl() As String, hzxl() As String, DPxl() As String, fjz() As String
@@ -264,10 +264,10 @@ Module ModSub
         End If
 
         If Sub_Main.ckLb <> Sub_Main.ckType.dcfj Then
-            dtTxt = "dcfj"
-            dtSqlstr = Sub_Main.DirPath & "data/" & dtTxt & ".mdb"
-            ckTable = "select FJ from " & dtTxt & " where (CM = '" & Replace(word, "'", "''") & "')"
-            blnFind = DataSeek(dtSqlstr, dtTxt, ckTable)
+            tableName = "dcfj"
+            dataFile = Sub_Main.DirPath & "data/" & tableName & ".mdb"
+            sqlStr = "select FJ from " & tableName & " where (CM = '" & Replace(word, "'", "''") & "')"
+            blnFind = DataSeek(dataFile, tableName, sqlStr)
             jcTt = Sub_Main.MdbTable.Rows.Count
             If jcTt = 0 Then GoTo EndDC
             If blnFind = False Then GoTo EndDC
