@@ -14,12 +14,6 @@ Partial Public Class Form1
 
 
 
-#Region " Windows 窗体设计器生成的代码 "
-
-    '窗体显示标记
-
-#End Region
-
     Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         '初始化标准词库到内存数据表
         Dim tableName, sql As String
