@@ -195,7 +195,7 @@ Partial Public Class Form1
         ' document is handled.
         If e.Url <> sender.Document.Url Then Exit Sub
 
-        Dim fileSize, BaiduUrl, pageUrl, thumbUrl As String
+        Dim fileSize, BaiduUrl, pageUrl As String
         Dim strhtml As String
         Dim xxStart, xtx As Integer
         Dim an As Integer
@@ -231,9 +231,6 @@ Partial Public Class Form1
                 xtx = InStr(pageUrl, "0.jpg")
                 If xtx = 0 Then xtx = InStr(pageUrl, "0.JPG")
                 If xxStart > 0 AndAlso xtx > xxStart Then
-                    ' The length runs from "http:" through the five characters of "0.jpg". With
-                    ' "http:" at 3 and "0.jpg" at 20, the 22 characters cover positions 3 to 24.
-                    thumbUrl = Mid(pageUrl, xxStart, xtx - xxStart + 5)
                     ' Searches below start after the thumbnail address, so the next "http:" found
                     ' is the second address in the same record.
                     pageUrl = Mid(pageUrl, xtx + 5)
