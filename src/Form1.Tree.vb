@@ -11,8 +11,8 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Cases ending in Exit Sub fill the list themselves; the rest only set ckLb and tableName and leave
-    ''' the query to the shared part below.
+    ''' Cases ending in Exit Sub fill the list themselves; the rest only set ckLb and tableName and
+    ''' leave the query to the shared part below.
     ''' </summary>
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Dim nodeText As String = TreeView1.SelectedNode.Text
