@@ -164,9 +164,9 @@ Public Class Input
                 For i = 1 To wordCount
 Mark:
                     ' Indexes already drawn are kept as Collection keys, so a repeat draw jumps
-                    ' back to Mark and tries again. Because wordCount is capped at intSl, enough unused
-                    ' indexes always remain and the loop ends. For example, with 12 rows and "7个",
-                    ' 7 different rows are drawn.
+                    ' back to Mark and tries again. Because wordCount is capped at intSl, enough
+                    ' unused indexes always remain and the loop ends. For example, with 12 rows and
+                    ' "7个", 7 different rows are drawn.
                     intS = Int(Rnd() * intSl)
                     If Not objCol.Contains(intS.ToString) Then
                         objCol.Add(i, intS.ToString, Nothing, Nothing)
