@@ -66,7 +66,6 @@ Module ModSub
         Dim myPlayer As New System.Media.SoundPlayer
         sysjfile = sysj
         myPlayer.Stream = sysjfile
-        myPlayer.LoadAsync()
         myPlayer.Play()
     End Sub
     Friend Sub DrawKzt(ByVal listIndex As Integer)
